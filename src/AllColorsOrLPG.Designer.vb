@@ -1,0 +1,263 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class AllColorsOrLPG
+    Inherits System.Windows.Forms.Form
+
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        If disposing AndAlso components IsNot Nothing Then
+            components.Dispose()
+        End If
+        MyBase.Dispose(disposing)
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(AllColorsOrLPG))
+        Me.Panel1 = New System.Windows.Forms.Panel
+        Me.Panel2 = New System.Windows.Forms.Panel
+        Me.Label7 = New System.Windows.Forms.Label
+        Me.Label6 = New System.Windows.Forms.Label
+        Me.Label5 = New System.Windows.Forms.Label
+        Me.Label4 = New System.Windows.Forms.Label
+        Me.RBConvertLPG = New System.Windows.Forms.RadioButton
+        Me.RBAllFColors = New System.Windows.Forms.RadioButton
+        Me.Label3 = New System.Windows.Forms.Label
+        Me.Label2 = New System.Windows.Forms.Label
+        Me.Label1 = New System.Windows.Forms.Label
+        Me.PictureBox1 = New System.Windows.Forms.PictureBox
+        Me.BCreate = New System.Windows.Forms.Button
+        Me.BAbout = New System.Windows.Forms.Button
+        Me.BBack = New System.Windows.Forms.Button
+        Me.BCancel = New System.Windows.Forms.Button
+        Me.BNext = New System.Windows.Forms.Button
+        Me.Panel1.SuspendLayout()
+        Me.Panel2.SuspendLayout()
+        CType(Me.PictureBox1, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.SuspendLayout()
+        '
+        'Panel1
+        '
+        Me.Panel1.Controls.Add(Me.Panel2)
+        Me.Panel1.Controls.Add(Me.BCreate)
+        Me.Panel1.Controls.Add(Me.BAbout)
+        Me.Panel1.Controls.Add(Me.BBack)
+        Me.Panel1.Controls.Add(Me.BCancel)
+        Me.Panel1.Controls.Add(Me.BNext)
+        Me.Panel1.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.Panel1.Location = New System.Drawing.Point(0, 0)
+        Me.Panel1.Name = "Panel1"
+        Me.Panel1.Size = New System.Drawing.Size(607, 306)
+        Me.Panel1.TabIndex = 1
+        '
+        'Panel2
+        '
+        Me.Panel2.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
+        Me.Panel2.Controls.Add(Me.Label7)
+        Me.Panel2.Controls.Add(Me.Label6)
+        Me.Panel2.Controls.Add(Me.Label5)
+        Me.Panel2.Controls.Add(Me.Label4)
+        Me.Panel2.Controls.Add(Me.RBConvertLPG)
+        Me.Panel2.Controls.Add(Me.RBAllFColors)
+        Me.Panel2.Controls.Add(Me.Label3)
+        Me.Panel2.Controls.Add(Me.Label2)
+        Me.Panel2.Controls.Add(Me.Label1)
+        Me.Panel2.Controls.Add(Me.PictureBox1)
+        Me.Panel2.Location = New System.Drawing.Point(2, 12)
+        Me.Panel2.Name = "Panel2"
+        Me.Panel2.Size = New System.Drawing.Size(595, 253)
+        Me.Panel2.TabIndex = 18
+        '
+        'Label7
+        '
+        Me.Label7.AutoSize = True
+        Me.Label7.Font = New System.Drawing.Font("Microsoft Sans Serif", 10.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label7.Location = New System.Drawing.Point(308, 211)
+        Me.Label7.Name = "Label7"
+        Me.Label7.Size = New System.Drawing.Size(137, 17)
+        Me.Label7.TabIndex = 17
+        Me.Label7.Text = "Flame Colors ONLY)"
+        '
+        'Label6
+        '
+        Me.Label6.AutoSize = True
+        Me.Label6.Font = New System.Drawing.Font("Microsoft Sans Serif", 10.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label6.Location = New System.Drawing.Point(286, 78)
+        Me.Label6.Name = "Label6"
+        Me.Label6.Size = New System.Drawing.Size(56, 17)
+        Me.Label6.TabIndex = 16
+        Me.Label6.Text = "display."
+        '
+        'Label5
+        '
+        Me.Label5.AutoSize = True
+        Me.Label5.Font = New System.Drawing.Font("Microsoft Sans Serif", 10.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label5.Location = New System.Drawing.Point(308, 194)
+        Me.Label5.Name = "Label5"
+        Me.Label5.Size = New System.Drawing.Size(234, 17)
+        Me.Label5.TabIndex = 15
+        Me.Label5.Text = "show into an LPG show only (Yellow"
+        '
+        'Label4
+        '
+        Me.Label4.AutoSize = True
+        Me.Label4.Font = New System.Drawing.Font("Microsoft Sans Serif", 10.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label4.Location = New System.Drawing.Point(308, 177)
+        Me.Label4.Name = "Label4"
+        Me.Label4.Size = New System.Drawing.Size(281, 17)
+        Me.Label4.TabIndex = 14
+        Me.Label4.Text = "Convert the existing full color choreography"
+        '
+        'RBConvertLPG
+        '
+        Me.RBConvertLPG.AutoSize = True
+        Me.RBConvertLPG.Font = New System.Drawing.Font("Microsoft Sans Serif", 10.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.RBConvertLPG.Location = New System.Drawing.Point(289, 153)
+        Me.RBConvertLPG.Name = "RBConvertLPG"
+        Me.RBConvertLPG.Size = New System.Drawing.Size(123, 21)
+        Me.RBConvertLPG.TabIndex = 13
+        Me.RBConvertLPG.TabStop = True
+        Me.RBConvertLPG.Text = "Convert to LPG"
+        Me.RBConvertLPG.UseVisualStyleBackColor = True
+        '
+        'RBAllFColors
+        '
+        Me.RBAllFColors.AutoSize = True
+        Me.RBAllFColors.Checked = True
+        Me.RBAllFColors.Font = New System.Drawing.Font("Microsoft Sans Serif", 10.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.RBAllFColors.Location = New System.Drawing.Point(289, 114)
+        Me.RBAllFColors.Name = "RBAllFColors"
+        Me.RBAllFColors.Size = New System.Drawing.Size(250, 21)
+        Me.RBAllFColors.TabIndex = 12
+        Me.RBAllFColors.TabStop = True
+        Me.RBAllFColors.Text = "Use All Flame Choreography Colors"
+        Me.RBAllFColors.UseVisualStyleBackColor = True
+        '
+        'Label3
+        '
+        Me.Label3.AutoSize = True
+        Me.Label3.Font = New System.Drawing.Font("Microsoft Sans Serif", 10.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label3.Location = New System.Drawing.Point(286, 61)
+        Me.Label3.Name = "Label3"
+        Me.Label3.Size = New System.Drawing.Size(256, 17)
+        Me.Label3.TabIndex = 11
+        Me.Label3.Text = "display (incluging LPG) or an Only LPG"
+        '
+        'Label2
+        '
+        Me.Label2.AutoSize = True
+        Me.Label2.Font = New System.Drawing.Font("Microsoft Sans Serif", 10.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label2.Location = New System.Drawing.Point(286, 44)
+        Me.Label2.Name = "Label2"
+        Me.Label2.Size = New System.Drawing.Size(242, 17)
+        Me.Label2.TabIndex = 10
+        Me.Label2.Text = "Choose if you want a full colour flame"
+        '
+        'Label1
+        '
+        Me.Label1.AutoSize = True
+        Me.Label1.Font = New System.Drawing.Font("Microsoft Sans Serif", 13.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label1.Location = New System.Drawing.Point(285, 14)
+        Me.Label1.Name = "Label1"
+        Me.Label1.Size = New System.Drawing.Size(62, 22)
+        Me.Label1.TabIndex = 9
+        Me.Label1.Text = "Step 4"
+        '
+        'PictureBox1
+        '
+        Me.PictureBox1.Image = CType(resources.GetObject("PictureBox1.Image"), System.Drawing.Image)
+        Me.PictureBox1.Location = New System.Drawing.Point(3, 3)
+        Me.PictureBox1.Name = "PictureBox1"
+        Me.PictureBox1.Size = New System.Drawing.Size(266, 244)
+        Me.PictureBox1.SizeMode = System.Windows.Forms.PictureBoxSizeMode.StretchImage
+        Me.PictureBox1.TabIndex = 0
+        Me.PictureBox1.TabStop = False
+        '
+        'BCreate
+        '
+        Me.BCreate.Enabled = False
+        Me.BCreate.Location = New System.Drawing.Point(463, 271)
+        Me.BCreate.Name = "BCreate"
+        Me.BCreate.Size = New System.Drawing.Size(75, 23)
+        Me.BCreate.TabIndex = 16
+        Me.BCreate.Text = "Create"
+        Me.BCreate.UseVisualStyleBackColor = True
+        '
+        'BAbout
+        '
+        Me.BAbout.Location = New System.Drawing.Point(103, 271)
+        Me.BAbout.Name = "BAbout"
+        Me.BAbout.Size = New System.Drawing.Size(75, 23)
+        Me.BAbout.TabIndex = 15
+        Me.BAbout.Text = "About..."
+        Me.BAbout.UseVisualStyleBackColor = True
+        '
+        'BBack
+        '
+        Me.BBack.Enabled = False
+        Me.BBack.Location = New System.Drawing.Point(301, 271)
+        Me.BBack.Name = "BBack"
+        Me.BBack.Size = New System.Drawing.Size(75, 23)
+        Me.BBack.TabIndex = 14
+        Me.BBack.Text = "<< Back"
+        Me.BBack.UseVisualStyleBackColor = True
+        '
+        'BCancel
+        '
+        Me.BCancel.Location = New System.Drawing.Point(184, 271)
+        Me.BCancel.Name = "BCancel"
+        Me.BCancel.Size = New System.Drawing.Size(75, 23)
+        Me.BCancel.TabIndex = 13
+        Me.BCancel.Text = "Cancel"
+        Me.BCancel.UseVisualStyleBackColor = True
+        '
+        'BNext
+        '
+        Me.BNext.Enabled = False
+        Me.BNext.Location = New System.Drawing.Point(382, 271)
+        Me.BNext.Name = "BNext"
+        Me.BNext.Size = New System.Drawing.Size(75, 23)
+        Me.BNext.TabIndex = 12
+        Me.BNext.Text = "Next >>"
+        Me.BNext.UseVisualStyleBackColor = True
+        '
+        'AllColorsOrLPG
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.ClientSize = New System.Drawing.Size(607, 306)
+        Me.Controls.Add(Me.Panel1)
+        Me.Icon = CType(resources.GetObject("$this.Icon"), System.Drawing.Icon)
+        Me.Name = "AllColorsOrLPG"
+        Me.Text = "ZendeLor Flames Wizard [v1.0] - Use All Colors or Use LPG"
+        Me.Panel1.ResumeLayout(False)
+        Me.Panel2.ResumeLayout(False)
+        Me.Panel2.PerformLayout()
+        CType(Me.PictureBox1, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.ResumeLayout(False)
+
+    End Sub
+    Friend WithEvents Panel1 As System.Windows.Forms.Panel
+    Friend WithEvents Panel2 As System.Windows.Forms.Panel
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents RBConvertLPG As System.Windows.Forms.RadioButton
+    Friend WithEvents RBAllFColors As System.Windows.Forms.RadioButton
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents PictureBox1 As System.Windows.Forms.PictureBox
+    Friend WithEvents BCreate As System.Windows.Forms.Button
+    Friend WithEvents BAbout As System.Windows.Forms.Button
+    Friend WithEvents BBack As System.Windows.Forms.Button
+    Friend WithEvents BCancel As System.Windows.Forms.Button
+    Friend WithEvents BNext As System.Windows.Forms.Button
+End Class

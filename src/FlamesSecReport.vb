@@ -1,0 +1,166 @@
+Option Explicit On
+Public Class FlamesSecReport
+    Private pFWControler As FWControler
+    Private StepNum As Integer = 5
+
+    Private Sub FlamesSecReport_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        ' Integer division centres the form on the primary screen's working area.
+        Me.Top = (Screen.PrimaryScreen.WorkingArea.Height - Me.Height) \ 2
+        Me.Left = (Screen.PrimaryScreen.WorkingArea.Width - Me.Width) \ 2
+    End Sub
+
+    Private Sub FlamesSecReport_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
+        ' Every close of this form, including after Next or Back, closes these default instances.
+        AboutBox.Close()
+        License.Close()
+    End Sub
+
+    ''' <summary>
+    ''' This must run before any button is used, or pFWControler is Nothing. Setting Checked below
+    ''' also fires the CheckedChanged handlers.
+    ''' </summary>
+    Public Sub getControler(ByVal pFWControler As FWControler) 'Used to pass the controler to this form
+        Me.pFWControler = pFWControler
+        Dim setSocketClass As FlamesWizard = Me.pFWControler.getFlamesWizard
+
+        TBMaxSeconds.Text = setSocketClass.MaxSecs
+
+        ' Any SecReport other than 0 or 1 is shown as a Word report.
+        If setSocketClass.SecReport = 0 Then
+            RBNoReport.Checked = True
+            RBReport.Checked = False
+            RBTXT.Enabled = False
+            RBDOC.Enabled = False
+            RBTXT.Checked = True
+            RBDOC.Checked = False
+            Label4.Enabled = False
+            TBMaxSeconds.Enabled = False
+        ElseIf setSocketClass.SecReport = 1 Then
+            RBNoReport.Checked = False
+            RBReport.Checked = True
+            RBTXT.Enabled = True
+            RBDOC.Enabled = True
+            RBTXT.Checked = True
+            RBDOC.Checked = False
+            Label4.Enabled = True
+            TBMaxSeconds.Enabled = True
+        Else
+            RBNoReport.Checked = False
+            RBReport.Checked = True
+            RBTXT.Enabled = True
+            RBDOC.Enabled = True
+            RBTXT.Checked = False
+            RBDOC.Checked = True
+            Label4.Enabled = True
+            TBMaxSeconds.Enabled = True
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' CheckedChanged fires on both check and uncheck, and this handler does not test
+    ''' RBReport.Checked.
+    ''' </summary>
+    Private Sub RBReport_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RBReport.CheckedChanged
+        RBTXT.Enabled = True
+        RBDOC.Enabled = True
+        Label4.Enabled = True
+        TBMaxSeconds.Enabled = True
+    End Sub
+
+    Private Sub RBNoReport_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RBNoReport.CheckedChanged
+        RBTXT.Enabled = False
+        RBDOC.Enabled = False
+        Label4.Enabled = False
+        TBMaxSeconds.Enabled = False
+    End Sub
+
+    Private Function CreateReportSeconds() As Boolean
+        Dim MaxSecs As Integer = 60
+        CreateReportSeconds = False
+        Dim DidItCreateFSFile As Boolean = False
+        If RBNoReport.Checked = True Then
+            ' The codes 0 = no report, 1 = TXT and 2 = Word match the SecReport values that
+            ' getControler reads back. MaxSecs keeps its default of 60 here because TBMaxSeconds
+            ' is not read.
+            pFWControler.CreateFSReportFile(0, MaxSecs)
+            DidItCreateFSFile = True 'Just cause I did not want to change pFWControler.CreateFSReportFile, so it will work for both
+        Else
+            Try
+                ' CInt throws on empty or non-numeric text, and it rounds decimals, so "80.6"
+                ' gives 81.
+                MaxSecs = CInt(TBMaxSeconds.Text)
+            Catch ex As Exception
+                MessageBox.Show("Maximum Seconds must be a number.", "Maximum Seconds", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+                CreateReportSeconds = False
+                Exit Function
+            End Try
+            If RBTXT.Checked = True Then
+                DidItCreateFSFile = pFWControler.CreateFSReportFile(1, MaxSecs)
+            Else
+                DidItCreateFSFile = pFWControler.CreateFSReportFile(2, MaxSecs)
+            End If
+        End If
+        CreateReportSeconds = DidItCreateFSFile
+    End Function
+
+    Private Sub BNext_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BNext.Click
+        Dim DidItCreateFSFile As Boolean = CreateReportSeconds()
+        Dim setSocketClass As FlamesWizard
+        Dim fileError As String = ""
+
+        If DidItCreateFSFile = True Then
+            setSocketClass = pFWControler.getFlamesWizard
+            If setSocketClass.SecReport = 1 Then
+                fileError = MessageBox.Show("File " & setSocketClass.TXTFPath & " already exists." & vbNewLine & " Do you want to replace it?", "Save SCL File", MessageBoxButtons.YesNo, MessageBoxIcon.Warning)
+            ElseIf setSocketClass.SecReport = 2 Then
+                fileError = MessageBox.Show("File " & setSocketClass.DOCFPath & " already exists." & vbNewLine & " Do you want to replace it?", "Save SCL File", MessageBoxButtons.YesNo, MessageBoxIcon.Warning)
+            End If
+            ' MessageBox.Show returns a DialogResult, which becomes a numeric string here, and "7"
+            ' is No. The question comes only after CreateFSReportFile has returned True, and No
+            ' keeps the wizard on this step.
+            If fileError = "7" Then
+                Exit Sub
+            End If
+        End If
+
+        FlamesRepsummary.Show()
+        ' Show runs before getControler, so the next form's Load cannot use the controller.
+        FlamesRepsummary.getControler(pFWControler)
+        Me.Close()
+    End Sub
+
+    Private Sub BBack_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BBack.Click
+        ' Going back also writes the report, the same as Next.
+        Dim DidItCreateFSFile As Boolean = CreateReportSeconds()
+        Dim setSocketClass As FlamesWizard
+        Dim fileError As String = ""
+
+        If DidItCreateFSFile = True Then
+            setSocketClass = pFWControler.getFlamesWizard
+            If setSocketClass.SecReport = 1 Then
+                fileError = MessageBox.Show("File " & setSocketClass.TXTFPath & " already exists." & vbNewLine & " Do you want to replace it?", "Save SCL File", MessageBoxButtons.YesNo, MessageBoxIcon.Warning)
+            ElseIf setSocketClass.SecReport = 2 Then
+                fileError = MessageBox.Show("File " & setSocketClass.DOCFPath & " already exists." & vbNewLine & " Do you want to replace it?", "Save SCL File", MessageBoxButtons.YesNo, MessageBoxIcon.Warning)
+            End If
+            If fileError = "7" Then
+                Exit Sub
+            End If
+        End If
+
+        AllColorsOrLPG.Show()
+        AllColorsOrLPG.getControler(pFWControler)
+        Me.Close()
+    End Sub
+
+    Private Sub BAbout_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BAbout.Click
+        AboutBox.Show()
+    End Sub
+
+    Private Sub BCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BCancel.Click
+        Dim response As String = MsgBox("Are you sure you want to close ZendeLor Flames Wizard?", MsgBoxStyle.YesNo)
+        ' MsgBox returns a MsgBoxResult, which becomes a numeric string here, and "6" is Yes.
+        If response = "6" Then
+            Me.Close()
+        End If
+    End Sub
+End Class
