@@ -7,10 +7,10 @@ Public Class FlameCodes2
     ''' <summary>
     ''' Each FlameCodes2 instance creates its own set of colour tables.
     ''' </summary>
-    Private RedFC As New PrinoTo.RedFlameCodes
-    Private YellowFC As New PrinoTo.YellowFlameCodes
-    Private GreenFC As New PrinoTo.GreenFlameCodes
-    Private BlueFC As New PrinoTo.BlueFlameCodes
+    Private RedFC As New Global.PrinoTo.RedFlameCodes
+    Private YellowFC As New Global.PrinoTo.YellowFlameCodes
+    Private GreenFC As New Global.PrinoTo.GreenFlameCodes
+    Private BlueFC As New Global.PrinoTo.BlueFlameCodes
 
     Public Function getChannelsFromCode(ByVal code As String) As String
 
