@@ -22,14 +22,14 @@ Public NotInheritable Class AboutBox
     Private Sub AboutBox_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
         License.Close()
 
-        ZendeLorFile.getLicenseMng(pLicenseMng)
+        PrinoTo.getLicenseMng(pLicenseMng)
 
         PrinoTo.Enabled = True
     End Sub
 
     ''' <summary>
     ''' Hides Register once LMLicFile reports licensed; the stored manager is what closing hands
-    ''' back to ZendeLorFile.
+    ''' back to PrinoTo.
     ''' </summary>
     Public Sub getLicenseMng(ByVal pLicenseMng As LicenseMng)
         Me.pLicenseMng = pLicenseMng
@@ -40,7 +40,7 @@ Public NotInheritable Class AboutBox
 
     Private Sub BOk_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BOk.Click
         Me.Close()
-        ZendeLorFile.getLicenseMng(pLicenseMng)
+        PrinoTo.getLicenseMng(pLicenseMng)
 
         PrinoTo.Enabled = True
     End Sub

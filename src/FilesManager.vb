@@ -25,11 +25,11 @@ Public Class FilesManager
         Dim y As Integer = charArray.Length - 1
         Dim length As Integer
         Dim index As Integer
-        ' Example: "C:\Shows\Demo.scl" becomes "C:\Shows\Demo", the last backslash is at 8, so
-        ' index 9 and length 4 give "Demo". If no backslash is found after the first character,
-        ' index and length stay 0 and an empty string is returned.
+        ' Example: "C:\Shows\Demo.scl" becomes "C:\Shows\Demo", the last separator ("\" or "/") is
+        ' at 8, so index 9 and length 4 give "Demo". If no separator is found after the first
+        ' character, index and length stay 0 and an empty string is returned.
         While (Not y = 0)
-            If charArray(y) = "\" Then
+            If charArray(y) = "\" Or charArray(y) = "/" Then
                 length = (charArray.Length - y - 1)
                 index = y + 1
                 Exit While
@@ -54,9 +54,9 @@ Public Class FilesManager
         Dim y As Integer = charArray.Length - 1
         Dim length As Integer
         ' Example: "C:\Shows\Demo.scl" gives length 9 and returns "C:\Shows\", keeping the
-        ' trailing backslash.
+        ' trailing separator ("\" or "/").
         While (Not y = 0)
-            If charArray(y) = "\" Then
+            If charArray(y) = "\" Or charArray(y) = "/" Then
                 y = y + 1
                 length = y
                 Exit While

@@ -369,11 +369,8 @@ Public Class FlamesSecSummaryRep
         r.Font.Name = "Verdana"
         r.Font.Size = 12
 
-        ' Create a table
-        If (Me.lastArrayPos = (Data.Length / 3)) Then
-            Me.lastArrayPos += 1
-        End If
-        Dim t As Word.Table = doc.Tables.Add(r2, Me.lastArrayPos, 3)
+        ' Create a table: one row for the header and one for each of the lastArrayPos codes
+        Dim t As Word.Table = doc.Tables.Add(r2, Me.lastArrayPos + 1, 3)
         t.Cell(1, 1).Range.Text = "Flame Code"
         t.Cell(1, 2).Range.Text = "Seconds Used"
         t.Cell(1, 3).Range.Text = "# of Times Used"
