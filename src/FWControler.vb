@@ -101,11 +101,11 @@ Public Class FWControler
             Report = pFlameReport.WriteReportFL(MDBFilePath, FileName, FileExt, fw.MusicFileP, fw.UseLPG, fw.MaxSecs, FlameDuration1, FlameDuration2)
         End If
 
-        If Not Report.Contains("ERROR") Then
+        If Not Report.StartsWith("ERROR!") Then
             Report = pFilesManager.exportToSCL(fw.SCLFileP, Report)
         End If
 
-        If Not Report.Contains("ERROR") And fw.SecReport <> 0 Then
+        If Not Report.StartsWith("ERROR!") And fw.SecReport <> 0 Then
             Dim pReport As New FlamesSecSummaryRep
             Dim created As Boolean
             If fw.SecReport = 1 Then
