@@ -64,6 +64,21 @@ Public Module Choreography
     End Function
 
     ''' <summary>
+    ''' Steps 1 to 6 as PrinoTo takes them: choreography, music, SCL path, colours, report,
+    ''' durations 0.5 and 0.3.
+    ''' </summary>
+    Public Function Wizard(ByVal choreography As String, ByVal lpg As Boolean, ByVal report As Integer, ByVal maxSecs As Integer) As FWControler
+        Dim controler As New FWControler
+        controler.addFOFilePath(choreography)
+        controler.addMusicFilePath("/music/show.wav")
+        controler.addSCLFilePath(controler.getFlamesWizard().SCLFilePDefault)
+        controler.addUseColorsOrLPG(lpg)
+        controler.CreateFSReportFile(report, maxSecs)
+        controler.addFlamesDurations(0.5, 0.3)
+        Return controler
+    End Function
+
+    ''' <summary>
     ''' The cues of an SCL script after the show header (MEM:1), each as its TYPE, TIMES, NAME and
     ''' channel lines joined by "|", as "TYPE:Flame|TIMES:1000,00:00:01.00,1.5,|NAME:004BLU_A|CHAN:4a255,".
     ''' </summary>

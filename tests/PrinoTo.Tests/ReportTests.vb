@@ -14,12 +14,7 @@ Public Class ReportTests
     Private Function Create(ByVal report As Integer) As FlamesWizard
         Dim choreographyFile As String = Choreography.Write(Path.Combine(NewFolder(), "Show.fir"), _
             {1000, Nothing, "004BLU_A"}, {2000, Nothing, "004BLU_A"}, {2000, "2.5", "1BL_AGM"}, {3000, Nothing, "002YEL_A"})
-        Dim controler As New FWControler
-        controler.addFOFilePath(choreographyFile)
-        controler.addSCLFilePath(controler.getFlamesWizard().SCLFilePDefault)
-        controler.addUseColorsOrLPG(False)
-        controler.CreateFSReportFile(report, 2)
-        controler.addFlamesDurations(0.5, 0.3)
+        Dim controler As FWControler = Wizard(choreographyFile, False, report, 2)
         Assert.Equal("Flames Choreography Report was successfully created." & vbCrLf & _
                      "Flames Seconds Report was successfully created.", controler.createSCLFile())
         Return controler.getFlamesWizard()

@@ -7,21 +7,6 @@ Imports Xunit
 <Collection("Program")>
 Public Class WizardTests
 
-    ''' <summary>
-    ''' Steps 1 to 6 as PrinoTo takes them: choreography, music, SCL path, colours, report,
-    ''' durations 0.5 and 0.3.
-    ''' </summary>
-    Private Function Wizard(ByVal choreography As String, ByVal lpg As Boolean, ByVal report As Integer, ByVal maxSecs As Integer) As FWControler
-        Dim controler As New FWControler
-        controler.addFOFilePath(choreography)
-        controler.addMusicFilePath("/music/show.wav")
-        controler.addSCLFilePath(controler.getFlamesWizard().SCLFilePDefault)
-        controler.addUseColorsOrLPG(lpg)
-        controler.CreateFSReportFile(report, maxSecs)
-        controler.addFlamesDurations(0.5, 0.3)
-        Return controler
-    End Function
-
     Private Function FlamesFile(ByVal folder As String) As String
         Return Choreography.Write(Path.Combine(folder, "Show.fir"), _
             {1000, Nothing, "004BLU_A"}, {1000, Nothing, "001RED_A"}, {3500, "2.5", "1BL_AGM"}, _
