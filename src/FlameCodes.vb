@@ -76,17 +76,17 @@ Public Class FlameCodes
     Public Function getChannelsCodesFromGroupCode(ByVal code As String) As String()
         Dim cmd As OleDbCommand
         Dim dr As OleDbDataReader = Nothing
-        ' result(6) holds seven entries, indices 0 to 6; slots with no matching row stay Nothing,
-        ' and an eighth row would raise IndexOutOfRangeException.
-        Dim result(6) As String
+        ' The single codes of the group, one entry a member; a code that is no group gives none.
+        Dim result(-1) As String
         Dim i As Integer
 
         cn.Open()
         i = 0
-        cmd = New OleDbCommand("select code from Flame where code=?", cn)
+        cmd = New OleDbCommand("select code from FlameGroup where groupCode=?", cn)
         cmd.Parameters.AddWithValue("?", If(code, ""))
         dr = cmd.ExecuteReader()
         While dr.Read()
+            ReDim Preserve result(i)
             result(i) = dr.GetString(0)
             i += 1
         End While

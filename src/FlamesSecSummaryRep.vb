@@ -31,14 +31,19 @@ Public Class FlamesSecSummaryRep
 
         ' Each helper opens and closes this connection itself, so it is closed between calls.
         Dim cn As New OleDb.OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & MDBFilePath)
+        lastArrayPos = 0
 
         'Get all the data from the database
         Dim data2(,) As String = Me.getAllData(cn, fileExt)
+        ' No rows (or no readable table) give an empty summary; a Comment that is not a number, none.
+        If data2 Is Nothing Then Return New String(-1, 2) {}
+        If data2(0, 0) = "ERROR" Then Return Nothing
 
         'Refine codes in array (data2) if it's LPG
         If (LPG = True) Then
-            'This function converts other colors to yellow codes
-            Me.ConvertToLPG(data2)
+            'This function converts other colors to yellow codes; Nothing when one cannot be
+            data2 = Me.ConvertToLPG(data2)
+            If data2 Is Nothing Then Return Nothing
 
             'Get unique Flame Codes
             codes2 = Me.getFlameCodes2(data2)
@@ -321,6 +326,7 @@ Public Class FlamesSecSummaryRep
         End If
 
         Dim Data(,) As String = Me.getCRData(MDBFilePath, FileExtension, LPG, FlameDuration1, FlameDuration2)
+        If Data Is Nothing Then Return Result
 
         '##########################################################
         'Create a new Word application
@@ -462,6 +468,7 @@ Public Class FlamesSecSummaryRep
         Dim Result As Boolean = False
 
         Dim Data(,) As String = Me.getCRData(MDBFilePath, FileExtension, LPG, FlameDuration1, FlameDuration2)
+        If Data Is Nothing Then Return Result
 
         Dim DataStr As String
 
@@ -502,8 +509,7 @@ Public Class FlamesSecSummaryRep
 
             If (Data(I, 1).Length = 1) Then
                 ' Cells are right-aligned by padding. The seconds cell is 18 characters between
-                ' bars, so "4.5" gets 14 spaces, the value and one space. A value longer than 6
-                ' characters matches no branch, and that cell is left out of the line.
+                ' bars, so "4.5" gets 14 spaces, the value and one space.
                 DataStr = DataStr & "                " & Data(I, 1) & " |"
             ElseIf (Data(I, 1).Length = 2) Then
                 DataStr = DataStr & "               " & Data(I, 1) & " |"
@@ -515,6 +521,8 @@ Public Class FlamesSecSummaryRep
                 DataStr = DataStr & "            " & Data(I, 1) & " |"
             ElseIf (Data(I, 1).Length = 6) Then
                 DataStr = DataStr & "           " & Data(I, 1) & " |"
+            Else
+                DataStr = DataStr & Data(I, 1).PadLeft(17) & " |"
             End If
 
             If (Data(I, 2).Length = 1) Then
@@ -643,12 +651,12 @@ Public Class FlamesSecSummaryRep
     Private Function ConvertToLPG(ByVal data As String(,)) As String(,)
         Dim NewCode As String
         For I4 As Integer = 0 To (data.Length / 5) - 1
-            If (data(I4, 4).Contains("YEL") = False) Then
-                ' Element writes change the caller's array in place. getCRData ignores the return
-                ' value, so only these writes take effect.
+            ' Codes that are not flame codes (the lights) stay as they are.
+            If (data(I4, 4).Contains("YEL") = False) And pFlameCodes.isFlameCode(data(I4, 4)) Then
                 NewCode = pFlameCodes.convertColorToYellowCode(data(I4, 4))
                 If (NewCode = "") Then
                     data = Nothing
+                    Exit For
                 Else
                     data(I4, 4) = NewCode
                 End If

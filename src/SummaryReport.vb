@@ -16,8 +16,8 @@ Public Class SummaryReport
     Public Sub createSummary(ByVal MDBFilePath As String)
         ' Get Data.
         Dim data As String(,) = getCRData(MDBFilePath)
-        ' Create Word Document
-        CreateDocFile(data)
+        ' Create Word Document, unless a Comment is not a number
+        If data IsNot Nothing Then CreateDocFile(data)
     End Sub
 
 
@@ -27,8 +27,8 @@ Public Class SummaryReport
     Public Sub createSummary2(ByVal MDBFilePath As String)
         ' Get Data.
         Dim data As String(,) = getCRData(MDBFilePath)
-        ' Create Word Document
-        CreateDocFile2(data)
+        ' Create Word Document, unless a Comment is not a number
+        If data IsNot Nothing Then CreateDocFile2(data)
     End Sub
 
     Private Sub CreateDocFile(ByVal data As String(,))
@@ -202,6 +202,9 @@ Public Class SummaryReport
 
         ' Set a base array with all data
         Dim str As String(,) = getAllData(cn)
+        ' No rows (or no readable table) give an empty summary; a Comment that is not a number, none.
+        If str Is Nothing Then Return New String(-1, 2) {}
+        If str(0, 0) = "ERROR" Then Return Nothing
         str = arrangeTimes(str)
         str = convertTimes(str)
         ' Code Name,Total Seconds,Count

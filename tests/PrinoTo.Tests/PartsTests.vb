@@ -51,6 +51,7 @@ Public Class PartsTests
             Assert.Equal(database.getChannelsFromCode(code), tables.getChannelsFromCode(code))
             Assert.Equal(database.convertColorToYellowCode(code), tables.convertColorToYellowCode(code))
             If Not code.Substring(0, 3).All(AddressOf Char.IsDigit) Then
+                Assert.Equal(tables.getChannelsCodesFromGroupCode(code).OrderBy(Function(c) c), database.getChannelsCodesFromGroupCode(code).OrderBy(Function(c) c))
                 ' A group's members together fire the group's channels.
                 Dim members As String = ""
                 For Each member As String In tables.getChannelsCodesFromGroupCode(code)
