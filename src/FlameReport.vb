@@ -223,10 +223,9 @@ Public Class FlameReport
                 If data(i, 4) = "Last" Then
                     Report = Report & "TYPE:Flames and Lights" & vbNewLine
                 Else
-                    ' For a merged cue this receives the whole comma-joined code list. Light is
-                    ' checked first, and a code that matches neither type leaves the TYPE value
-                    ' empty.
-                    Report = Report & "TYPE:" & Me.checkTypeCue(data(i, 3)) & vbNewLine
+                    ' A merged cue takes the type of its first code. Light is checked first, and a
+                    ' code that matches neither type leaves the TYPE value empty.
+                    Report = Report & "TYPE:" & Me.checkTypeCue(getcode(data(i, 3))) & vbNewLine
                 End If
 
                 Report = Report & "FUNCTION:1" & vbNewLine
@@ -504,11 +503,10 @@ Public Class FlameReport
                 retValue(dataRow, 1) = data(i, 1)
                 retValue(dataRow, 2) = data(i, 2)
                 retValue(dataRow, 3) = data(i, 4)
-                ' The first row's type decides which duration the later same-time rows are
-                ' compared with. Flame rows are compared with the flame duration and light rows
-                ' with the light duration.
+                ' Later same-time rows, flame or light, are folded only if their duration equals
+                ' the duration of this group's first row, so both durations are set from it.
                 If pFlameCodes.isFlameCode(retValue(dataRow, 3)) Then
-                    oldfiringflame = data(i, 2)
+                    oldfiringflame = data(i, 2) : oldfiringlight = oldfiringflame
                     newfiring = pFlameCodes.getChannelsFromCode(data(i, 4))
                     If newfiring = "" Then
                         Return Nothing
@@ -516,7 +514,7 @@ Public Class FlameReport
                     retValue(dataRow, 4) = newfiring
                 Else
                     If pLightCodes.isLightCode(retValue(dataRow, 3)) Then
-                        oldfiringlight = data(i, 2)
+                        oldfiringlight = data(i, 2) : oldfiringflame = oldfiringlight
                         newfiring = pLightCodes.getChannelsFromCode(data(i, 4))
                         If newfiring = "" Then
                             Return Nothing
@@ -805,8 +803,9 @@ Public Class FlameReport
         Dim newcode As String
 
         For i As Integer = 0 To CInt(data.Length / 5 - 1) Step 1
-            ' Codes that already contain "YEL" are left unchanged.
-            If data(i, 4).Contains("YEL") = False Then
+            ' Codes that already contain "YEL", and codes that are not flame codes (the lights),
+            ' are left unchanged.
+            If data(i, 4).Contains("YEL") = False And pFlameCodes.isFlameCode(data(i, 4)) Then
                 newcode = pFlameCodes.convertColorToYellowCode(data(i, 4))
                 ' One code that cannot be converted discards the whole table.
                 If newcode = "" Then data = Nothing : Exit For

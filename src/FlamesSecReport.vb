@@ -74,7 +74,10 @@ Public Class FlamesSecReport
         TBMaxSeconds.Enabled = False
     End Sub
 
-    Private Function CreateReportSeconds() As Boolean
+    ''' <summary>
+    ''' Nothing when the seconds are not a number, else whether the report file already exists.
+    ''' </summary>
+    Private Function CreateReportSeconds() As Boolean?
         Dim MaxSecs As Integer = 60
         CreateReportSeconds = False
         Dim DidItCreateFSFile As Boolean = False
@@ -91,7 +94,7 @@ Public Class FlamesSecReport
                 MaxSecs = CInt(TBMaxSeconds.Text)
             Catch ex As Exception
                 MessageBox.Show("Maximum Seconds must be a number.", "Maximum Seconds", MessageBoxButtons.OK, MessageBoxIcon.Warning)
-                CreateReportSeconds = False
+                CreateReportSeconds = Nothing
                 Exit Function
             End Try
             If RBTXT.Checked = True Then
@@ -104,9 +107,11 @@ Public Class FlamesSecReport
     End Function
 
     Private Sub BNext_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BNext.Click
-        Dim DidItCreateFSFile As Boolean = CreateReportSeconds()
+        Dim DidItCreateFSFile As Boolean? = CreateReportSeconds()
         Dim setSocketClass As FlamesWizard
         Dim fileError As String = ""
+        ' Seconds that are not a number keep the wizard on this step.
+        If DidItCreateFSFile Is Nothing Then Exit Sub
 
         If DidItCreateFSFile = True Then
             setSocketClass = pFWControler.getFlamesWizard
@@ -131,9 +136,10 @@ Public Class FlamesSecReport
 
     Private Sub BBack_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BBack.Click
         ' Going back also writes the report, the same as Next.
-        Dim DidItCreateFSFile As Boolean = CreateReportSeconds()
+        Dim DidItCreateFSFile As Boolean? = CreateReportSeconds()
         Dim setSocketClass As FlamesWizard
         Dim fileError As String = ""
+        If DidItCreateFSFile Is Nothing Then Exit Sub
 
         If DidItCreateFSFile = True Then
             setSocketClass = pFWControler.getFlamesWizard

@@ -58,7 +58,7 @@ Public Class MusicFile
 
         ' To show the actual path in the FD.
         If (TBMusicFilePath.Text <> "") Then
-            OpenFD.InitialDirectory = TBMusicFilePath.Text
+            OpenFD.InitialDirectory = IO.Path.GetDirectoryName(TBMusicFilePath.Text)
         End If
 
         ' Default-Values

@@ -57,11 +57,11 @@ Public Class PrinoTo
         ' Leaving a step first saves that step's choices into the controller. Back runs the same
         ' code, so invalid durations on step 6 also block going back.
         If ActualStep = 3 Then 'Check if file already exists and stops the process if needed
-            checkExistsFile()
+            If Not checkExistsFile() Then Exit Sub
         ElseIf ActualStep = 4 Then
             addChoreographyColors()
         ElseIf ActualStep = 5 Then
-            checkCreateReportSeconds()
+            If Not checkCreateReportSeconds() Then Exit Sub
         ElseIf ActualStep = 6 Then
             ' 0 = empty, 1 = equal values, -1 = not a number. Any other result lets the step
             ' change.
@@ -99,7 +99,7 @@ Public Class PrinoTo
         ElseIf ActualStep = 4 Then
             addChoreographyColors()
         ElseIf ActualStep = 5 Then
-            checkCreateReportSeconds()
+            If Not checkCreateReportSeconds() Then Exit Sub
         ElseIf ActualStep = 6 Then
             Dim flag As Integer = checkFlamesDurations()
             If flag = 0 Then
@@ -115,6 +115,10 @@ Public Class PrinoTo
         End If
 
         ActualStep = ActualStep - 1
+        ' A "Lights" choreography skipped steps 4 to 6 on the way forward, so it does on the way back.
+        If ActualStep = 6 And FileType = "Lights" Then
+            ActualStep = 3
+        End If
         If ActualStep = 1 Then
             BBack.Enabled = False
         Else
@@ -336,7 +340,7 @@ Public Class PrinoTo
    
     Private Sub BOpenFOFile_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BOpenFOFile.Click
         If TBZendeLorFilePath.Text <> "" Then
-            OpenFD.InitialDirectory = TBZendeLorFilePath.Text
+            OpenFD.InitialDirectory = IO.Path.GetDirectoryName(TBZendeLorFilePath.Text)
         End If
         ' Cleared so the dialog does not suggest the file picked in the other step.
         OpenFD.FileName = ""
@@ -378,7 +382,7 @@ Public Class PrinoTo
 
     Private Sub BOpenMusicFile_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BOpenMusicFile.Click
         If TBMusicFilePath.Text <> "" Then
-            OpenFD.InitialDirectory = TBMusicFilePath.Text
+            OpenFD.InitialDirectory = IO.Path.GetDirectoryName(TBMusicFilePath.Text)
         End If
         OpenFD.FileName = ""
         OpenFD.Title = "Open Music File"
@@ -386,24 +390,27 @@ Public Class PrinoTo
         OpenFD.ShowDialog()
     End Sub
 
-    Private Sub checkExistsFile()
+    ''' <summary>
+    ''' Returns False when the SCL file already exists and the user does not want it replaced.
+    ''' </summary>
+    Private Function checkExistsFile() As Boolean
         Dim ExistsFile As Boolean
         Dim answer As String
         ' Records the path and returns whether a file already exists there.
         ExistsFile = pFWControler.addSCLFilePath(TBSCLFilePath.Text)
         If ExistsFile Then
             answer = MessageBox.Show("File " & TBSCLFilePath.Text & " already exists." & vbCrLf & " Do you want to replace it?", "Save SCL File", MessageBoxButtons.YesNo, MessageBoxIcon.Warning)
-            ' "7" is the No result. It only ends this sub, and the caller still moves on to the
-            ' next step.
+            ' "7" is the No result, which keeps the wizard on this step.
             If answer = "7" Then
-                Exit Sub
+                Return False
             End If
         End If
-    End Sub
+        Return True
+    End Function
 
     Private Sub BSaveSCLFile_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BSaveSCLFile.Click
         If TBSCLFilePath.Text <> "" Then
-            SaveFD.InitialDirectory = TBSCLFilePath.Text
+            SaveFD.InitialDirectory = IO.Path.GetDirectoryName(TBSCLFilePath.Text)
         End If
         SaveFD.FileName = pFWControler.getFileName
         SaveFD.Title = "Save SCL File"
@@ -431,11 +438,14 @@ Public Class PrinoTo
 
     ''' <summary>
     ''' A True result from CreateReportSeconds leads to a replace prompt for the report file of the
-    ''' chosen format.
+    ''' chosen format. Returns False, to stay on the step, when the seconds are not a number or the
+    ''' user does not want the report file replaced.
     ''' </summary>
-    Private Sub checkCreateReportSeconds()
+    Private Function checkCreateReportSeconds() As Boolean
         Dim yesno As String
-        If CreateReportSeconds() Then
+        Dim exists As Boolean? = CreateReportSeconds()
+        If exists Is Nothing Then Return False
+        If exists Then
             Dim FWControler As FlamesWizard
             FWControler = pFWControler.getFlamesWizard()
             yesno = ""
@@ -446,10 +456,11 @@ Public Class PrinoTo
             End If
             ' yesno stays "" when there is no report, so only an explicit No matches.
             If yesno = "7" Then
-                Exit Sub
+                Return False
             End If
         End If
-    End Sub
+        Return True
+    End Function
 
     Private Sub RBReport_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles RBReport.CheckedChanged
         RBTXT.Enabled = True
@@ -466,10 +477,10 @@ Public Class PrinoTo
     End Sub
 
     ''' <summary>
-    ''' Returns False when the seconds box is not an integer, because Exit Function leaves the
+    ''' Returns Nothing when the seconds box is not an integer, because Exit Function leaves the
     ''' default result.
     ''' </summary>
-    Private Function CreateReportSeconds() As Boolean
+    Private Function CreateReportSeconds() As Boolean?
         Dim secs As Integer = 60
         Dim flag As Boolean = False
         Dim ans As Boolean = False

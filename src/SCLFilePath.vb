@@ -40,7 +40,7 @@ Public Class SCLFilePath
 
     Private Sub BSaveSCLFile_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BSaveSCLFile.Click
         If TBSCLFilePath.Text <> "" Then
-            Me.SaveFD.InitialDirectory = TBSCLFilePath.Text
+            Me.SaveFD.InitialDirectory = IO.Path.GetDirectoryName(TBSCLFilePath.Text)
         End If
         SaveFD.FileName = Me.pFWControler.getFileName
         Me.SaveFD.Title = "Save SCL File"

@@ -52,7 +52,7 @@ Public Class ZendeLorFile
 
     Private Sub BOpenFOFile_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BOpenFOFile.Click
         If TBZendeLorFilePath.Text <> "" Then
-            OpenFD.InitialDirectory = TBZendeLorFilePath.Text
+            OpenFD.InitialDirectory = IO.Path.GetDirectoryName(TBZendeLorFilePath.Text)
         End If
         OpenFD.FileName = ""
         OpenFD.Title = "Open ZendeLor Coreography File"

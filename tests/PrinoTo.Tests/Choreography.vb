@@ -1,5 +1,6 @@
 Imports System.IO
 Imports System.Reflection
+Imports System.Windows.Forms
 Imports Mono.Data.Sqlite
 Imports Xunit
 
@@ -76,6 +77,23 @@ Public Module Choreography
         controler.CreateFSReportFile(report, maxSecs)
         controler.addFlamesDurations(0.5, 0.3)
         Return controler
+    End Function
+
+    ''' <summary>
+    ''' Runs the action, giving each message box that it shows the reply; returns how many it showed.
+    ''' </summary>
+    Public Function Answer(ByVal reply As DialogResult, ByVal action As Action) As Integer
+        Dim answered As New List(Of Form)
+        Using timer As New Timer With {.Interval = 50}
+            AddHandler timer.Tick, Sub()
+                                       For Each box As Form In Application.OpenForms.Cast(Of Form)().ToList()
+                                           If box.Modal And Not answered.Contains(box) Then answered.Add(box) : box.DialogResult = reply
+                                       Next
+                                   End Sub
+            timer.Start()
+            action()
+        End Using
+        Return answered.Count
     End Function
 
     ''' <summary>

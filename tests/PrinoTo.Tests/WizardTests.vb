@@ -1,4 +1,6 @@
 Imports System.IO
+Imports System.Reflection
+Imports System.Windows.Forms
 Imports Xunit
 
 ''' <summary>
@@ -70,15 +72,20 @@ Public Class WizardTests
                       "TYPE:Light|TIMES:3500,0,0,|NAME:Last|CHAN:"}, Cues(controler.getFlamesWizard().SCLFileP))
     End Sub
 
+    ''' <summary>
+    ''' With LPG and a report: the lights keep their codes, and a flame cue at a light cue's time with
+    ''' the same duration joins it, whatever the duration of the flame group before.
+    ''' </summary>
     <Fact>
     Public Sub MixedScriptTypesEachCue()
         Dim choreographyFile As String = Choreography.Write(Path.Combine(NewFolder(), "Mixed.fir"), _
-            {1000, Nothing, "004BLU_A"}, {2000, Nothing, "LIGHT_01"}, {3000, Nothing, "LIGHT_02"})
-        Dim controler As FWControler = Wizard(choreographyFile, False, 0, 60)
+            {1000, "2", "004BLU_A"}, {2000, Nothing, "LIGHT_01"}, {2000, Nothing, "001RED_A"}, {3000, Nothing, "LIGHT_02"})
+        Dim controler As FWControler = Wizard(choreographyFile, True, 1, 60)
 
-        controler.createSCLFile()
-        Assert.Equal({"TYPE:Flame|TIMES:1000,00:00:01.00,0.5,|NAME:004BLU_A|CHAN:4a255,", _
-                      "TYPE:Light|TIMES:2000,00:00:02.00,0.5,|NAME:LIGHT_01|CHAN:209a255,", _
+        Assert.Equal("Flames Choreography Report was successfully created." & vbCrLf & _
+                     "Flames Seconds Report was successfully created.", controler.createSCLFile())
+        Assert.Equal({"TYPE:Flame|TIMES:1000,00:00:01.00,2,|NAME:002YEL_A|CHAN:2a255,", _
+                      "TYPE:Light|TIMES:2000,00:00:02.00,0.5,|NAME:LIGHT_01,002YEL_A|CHAN:209a255,2a255,", _
                       "TYPE:Light|TIMES:3000,00:00:03.00,1,|NAME:LIGHT_02|CHAN:210a255,", _
                       "TYPE:Flames and Lights|TIMES:4000,0,0,|NAME:Last|CHAN:"}, Cues(controler.getFlamesWizard().SCLFileP))
     End Sub
@@ -108,6 +115,42 @@ Public Class WizardTests
         Assert.True(controler.addSCLFilePath(Path.Combine(folder, "Show.scl")))
         Assert.True(controler.CreateFSReportFile(2, 60))
         Assert.Equal(Path.Combine(folder, "Show.doc"), controler.getFlamesWizard().DOCFPath)
+    End Sub
+
+    ''' <summary>
+    ''' PrinoTo's steps 3 and 5: No to replacing a file, or seconds that are not a number, keep the
+    ''' wizard on the step; Yes moves on.
+    ''' </summary>
+    <Fact>
+    Public Sub NoToReplacingOrSecondsThatAreNoNumberKeepTheStep()
+        Dim folder As String = NewFolder()
+        File.WriteAllText(Path.Combine(folder, "Show.scl"), "")
+        File.WriteAllText(Path.Combine(folder, "Show.txt"), "")
+        Dim flags As BindingFlags = BindingFlags.NonPublic Or BindingFlags.Instance
+        Using form As New Global.PrinoTo.PrinoTo
+            form.Show()
+            CType(form.GetType().GetField("pFWControler", flags).GetValue(form), FWControler).addFOFilePath(FlamesFile(folder))
+            Dim actualStep As FieldInfo = form.GetType().GetField("ActualStep", flags)
+            Dim pressNext As Action = Sub() form.GetType().GetMethod("BNext_Click", flags).Invoke(form, {Nothing, EventArgs.Empty})
+            actualStep.SetValue(form, 3)
+            form.Controls.Find("TBSCLFilePath", True)(0).Text = Path.Combine(folder, "Show.scl")
+
+            Assert.Equal(1, Answer(DialogResult.No, pressNext))
+            Assert.Equal(3, actualStep.GetValue(form))
+            Assert.Equal(1, Answer(DialogResult.Yes, pressNext))
+            Assert.Equal(0, Answer(DialogResult.Yes, pressNext))
+            Assert.Equal(5, actualStep.GetValue(form))
+
+            CType(form.Controls.Find("RBReport", True)(0), RadioButton).Checked = True
+            form.Controls.Find("TBMaxSeconds", True)(0).Text = "soon"
+            Assert.Equal(1, Answer(DialogResult.OK, pressNext))
+            Assert.Equal(5, actualStep.GetValue(form))
+            form.Controls.Find("TBMaxSeconds", True)(0).Text = "45"
+            Assert.Equal(1, Answer(DialogResult.No, pressNext))
+            Assert.Equal(5, actualStep.GetValue(form))
+            Assert.Equal(1, Answer(DialogResult.Yes, pressNext))
+            Assert.Equal(6, actualStep.GetValue(form))
+        End Using
     End Sub
 
     <Fact>
