@@ -1,7 +1,3 @@
-Imports System
-Imports System.IO
-Imports System.Text
-Imports System.Data
 Imports System.Data.OleDb
 
 Public Class FlameReport
@@ -119,10 +115,9 @@ Public Class FlameReport
             Report = "ERROR! Comment Column, within ZendeLor Coreography File, must have numbers"
             Return Report
         End If
-        Dim Text As String = ""
         ' Numbering starts at 2 because MEM:1 is the show header cue written above.
         Dim count As Integer = 2
-        data = CType(addLastRow(data), Global.System.String(,))
+        data = addLastRow(data)
 
         data = addLightsLightningTime(data)
 
@@ -157,7 +152,6 @@ Public Class FlameReport
                 Report = Report & "'**********************************************************************" & vbNewLine
 
                 count = count + 1
-                Text = ""
             End If
         Next
 
@@ -195,7 +189,6 @@ Public Class FlameReport
             Report = "ERROR! Comment Column, within ZendeLor Coreography File, must have numbers"
             Return Report
         End If
-        Dim Text As String = ""
         ' Colour conversion runs before the closing row is added, so that row is never passed to
         ' the conversion. It also runs before merging, so channels are looked up for the converted
         ' codes.
@@ -207,7 +200,7 @@ Public Class FlameReport
             End If
         End If
         Dim count As Integer = 2
-        data = CType(addLastRow(data), Global.System.String(,))
+        data = addLastRow(data)
         data = addFlamesFiringTime(data, FlameDuration1, FlameDuration2)
 
         data = checkRepetedTimes(data)
@@ -246,7 +239,6 @@ Public Class FlameReport
 
 
                 count = count + 1
-                Text = ""
             End If
         Next
         Return Report
@@ -292,7 +284,6 @@ Public Class FlameReport
             Report = "ERROR! Comment Column, within ZendeLor Coreography File, must have numbers"
             Return Report
         End If
-        Dim Text As String = ""
         If LPG = True Then
             data = ConvertToLPG(data)
             If data Is Nothing Then
@@ -301,7 +292,7 @@ Public Class FlameReport
             End If
         End If
         Dim count As Integer = 2
-        data = CType(addLastRow(data), Global.System.String(,))
+        data = addLastRow(data)
         data = addFlamesFiringTime(data, FlameDuration1, FlameDuration2)
 
         data = checkRepetedTimes(data)
@@ -333,7 +324,6 @@ Public Class FlameReport
 
 
                 count = count + 1
-                Text = ""
             End If
         Next
         Return Report
@@ -455,7 +445,6 @@ Public Class FlameReport
                     If data(j, 0) = curTime Then
                         newfiring = pLightCodes.getChannelsFromCode(data(j, 4))
                         If newfiring = "" Then Return Nothing
-                        If j = 7 Then j = j
                         If data(j, 2) = oldfiring Then
                             ' Only characters from index 5 onward of each further channel string
                             ' are appended. The first row's full string supplies the leading five,
@@ -496,7 +485,6 @@ Public Class FlameReport
 
 
         For i As Integer = 0 To CInt(data.Length / 5 - 1) Step 1
-            If i = 300 Then i = i
             If (data(i, 0) <> "") And (data(i, 4) <> "Last") Then
                 curTime = data(i, 0)
                 retValue(dataRow, 0) = data(i, 0)
@@ -529,7 +517,6 @@ Public Class FlameReport
 
 
                 For j As Integer = i + 1 To CInt(data.Length / 5 - 1) Step 1
-                    If j = 306 Then j = j
                     If data(j, 0) = curTime Then
                         ' A merged list is checked by its first code only, because the list grows
                         ' with every folded row.
@@ -537,7 +524,6 @@ Public Class FlameReport
                             If pFlameCodes.isFlameCode(data(j, 4)) Then
                                 newfiring = pFlameCodes.getChannelsFromCode(data(j, 4))
                                 If newfiring = "" Then Return Nothing
-                                If j = 7 Then j = j
                                 If data(j, 2) = oldfiringflame Then
                                     retValue(dataRow, 4) = retValue(dataRow, 4) & newfiring.ToCharArray(5, newfiring.Length - 5)
                                     retValue(dataRow, 3) = retValue(dataRow, 3) & "," & data(j, 4)
@@ -546,7 +532,6 @@ Public Class FlameReport
                             ElseIf pLightCodes.isLightCode(data(j, 4)) Then
                                 newfiring = pLightCodes.getChannelsFromCode(data(j, 4))
                                 If newfiring = "" Then Return Nothing
-                                If j = 7 Then j = j
                                 If data(j, 2) = oldfiringlight Then
                                     retValue(dataRow, 4) = retValue(dataRow, 4) & newfiring.ToCharArray(5, newfiring.Length - 5)
                                     retValue(dataRow, 3) = retValue(dataRow, 3) & "," & data(j, 4)
@@ -559,7 +544,6 @@ Public Class FlameReport
                             If pFlameCodes.isFlameCode(data(j, 4)) Then
                                 newfiring = pFlameCodes.getChannelsFromCode(data(j, 4))
                                 If newfiring = "" Then Return Nothing
-                                If j = 7 Then j = j
                                 If data(j, 2) = oldfiringflame Then
                                     retValue(dataRow, 4) = retValue(dataRow, 4) & newfiring.ToCharArray(5, newfiring.Length - 5)
                                     retValue(dataRow, 3) = retValue(dataRow, 3) & "," & data(j, 4)
@@ -568,7 +552,6 @@ Public Class FlameReport
                             ElseIf pLightCodes.isLightCode(data(j, 4)) Then
                                 newfiring = pLightCodes.getChannelsFromCode(data(j, 4))
                                 If newfiring = "" Then Return Nothing
-                                If j = 7 Then j = j
                                 If data(j, 2) = oldfiringlight Then
                                     retValue(dataRow, 4) = retValue(dataRow, 4) & newfiring.ToCharArray(5, newfiring.Length - 5)
                                     retValue(dataRow, 3) = retValue(dataRow, 3) & "," & data(j, 4)
@@ -612,8 +595,8 @@ Public Class FlameReport
         If code.Contains(",") Then
             Dim cadchar() As Char = code.ToCharArray()
             For i As Integer = 0 To cadchar.Length - 1
-                If CType(cadchar(i), String) = "," Then Exit For
-                retvalue = retvalue & CType(cadchar(i), String)
+                If cadchar(i) = "," Then Exit For
+                retvalue = retvalue & cadchar(i)
             Next
         Else
             retvalue = code
@@ -629,7 +612,7 @@ Public Class FlameReport
         Return retvalue
     End Function
 
-    Private Function addLastRow(ByVal data As String(,)) As Object
+    Private Function addLastRow(ByVal data As String(,)) As String(,)
         Dim dataRetVal(CInt(data.Length / 5), 4) As String
         Dim lastrowData As Integer = CInt(data.Length / 5 - 1)
         Dim cad As Integer = CInt(data.Length / 5)
@@ -645,8 +628,8 @@ Public Class FlameReport
         ' The closing row sits one second after the last loaded cue. For example, a final cue at
         ' 12500 ms gives a closing row at 13500. It has no duration, and its "Last" description
         ' ends both duration passes and both merge passes.
-        dataRetVal(cad, 1) = CType(0, String)
-        dataRetVal(cad, 2) = CType(0, String)
+        dataRetVal(cad, 1) = "0"
+        dataRetVal(cad, 2) = "0"
         dataRetVal(cad, 3) = ""
         dataRetVal(cad, 4) = "Last"
         Return dataRetVal
@@ -675,7 +658,7 @@ Public Class FlameReport
 
             reader = cmd.ExecuteReader()
             While reader.Read()
-                data(i, 0) = CType(reader.GetInt32(0), String)
+                data(i, 0) = reader.GetInt32(0).ToString
                 data(i, 1) = reader.GetString(4)
                 ' Only the first 11 characters of the time text are kept. The text must be at
                 ' least that long, or Remove throws.
@@ -795,7 +778,6 @@ Public Class FlameReport
             Case 12
                 mon = "December"
         End Select
-        Dim year As Integer = dateToday.Year
         Return day.ToString & th & " " & mon & " " & dateToday.Year.ToString
     End Function
 

@@ -1,5 +1,3 @@
-Imports System.Windows.Forms
-Imports PrinoTo.FWControler
 Public Class FlamesRepsummary
     Dim pFWControler As FWControler
 

@@ -1,5 +1,3 @@
-Imports System.ComponentModel
-
 Public Class ZendeLorFile
     Dim pFWControler As FWControler
     Dim pLicenseMng As LicenseMng
