@@ -74,7 +74,7 @@ Public Class AllColorsOrLPG
 
     ' Cancel the wizard
     Private Sub BCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BCancel.Click
-        Dim result As String = MsgBox("Are you sure you want to close ZendeLor Flames Wizard?", MsgBoxStyle.YesNo)
+        Dim result As MsgBoxResult = MsgBox("Are you sure you want to close ZendeLor Flames Wizard?", MsgBoxStyle.YesNo)
 
         If result = MsgBoxResult.Yes Then
             Me.Close()

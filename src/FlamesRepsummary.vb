@@ -1,12 +1,12 @@
 Public Class FlamesRepsummary
     Dim pFWControler As FWControler
 
-    Private Sub ZendeLorFlames_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub FlamesRepsummary_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.Top = (System.Windows.Forms.Screen.PrimaryScreen.WorkingArea.Height - Me.Height) \ 2
         Me.Left = (System.Windows.Forms.Screen.PrimaryScreen.WorkingArea.Width - Me.Width) \ 2
     End Sub
 
-    Private Sub ZendeLorFlames_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
+    Private Sub FlamesRepsummary_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
         AboutBox.Close()
         License.Close()
     End Sub
@@ -27,7 +27,6 @@ Public Class FlamesRepsummary
     End Sub
 
     Private Sub BCreate_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BCreate.Click
-        Dim answer As String
         Dim strSCLFile As String
         ' Disabled first so a second click cannot start another run while the file is being made.
         Me.BCreate.Enabled = False
@@ -47,15 +46,15 @@ Public Class FlamesRepsummary
         ' Success and failure are told apart only by "ERROR" in the returned text, which is shown
         ' as the message either way.
         If strSCLFile.Contains("ERROR") Then
-            answer = MessageBox.Show(strSCLFile, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            MessageBox.Show(strSCLFile, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
         Else
             ' For any other SecReport value no message appears, but the form still closes.
             If pFlamesWizard.SecReport = 0 Then
-                answer = MessageBox.Show(strSCLFile, "SCL File Successfully Created", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                MessageBox.Show(strSCLFile, "SCL File Successfully Created", MessageBoxButtons.OK, MessageBoxIcon.Information)
             ElseIf pFlamesWizard.SecReport = 1 Then
-                answer = MessageBox.Show(strSCLFile, "SCL & TXT Files Successfully Created", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                MessageBox.Show(strSCLFile, "SCL & TXT Files Successfully Created", MessageBoxButtons.OK, MessageBoxIcon.Information)
             ElseIf pFlamesWizard.SecReport = 2 Then
-                answer = MessageBox.Show(strSCLFile, "SCL & DOC Files Successfully Created", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                MessageBox.Show(strSCLFile, "SCL & DOC Files Successfully Created", MessageBoxButtons.OK, MessageBoxIcon.Information)
             End If
         End If
 
@@ -69,9 +68,8 @@ Public Class FlamesRepsummary
     End Sub
 
     Private Sub BCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BCancel.Click
-        Dim a As String = MsgBox("Are you sure you want to close ZendeLor Flames Wizard?", MsgBoxStyle.YesNo)
-        ' MsgBox returns a MsgBoxResult; converted to String it becomes its number, and 6 is Yes.
-        If a = "6" Then
+        Dim answer As MsgBoxResult = MsgBox("Are you sure you want to close ZendeLor Flames Wizard?", MsgBoxStyle.YesNo)
+        If answer = MsgBoxResult.Yes Then
             Me.Close()
         End If
     End Sub

@@ -21,12 +21,12 @@ Public Class FlamesSecReport
     ''' </summary>
     Public Sub getControler(ByVal pFWControler As FWControler) 'Used to pass the controler to this form
         Me.pFWControler = pFWControler
-        Dim setSocketClass As FlamesWizard = Me.pFWControler.getFlamesWizard
+        Dim pFlamesWizard As FlamesWizard = Me.pFWControler.getFlamesWizard
 
-        TBMaxSeconds.Text = setSocketClass.MaxSecs
+        TBMaxSeconds.Text = pFlamesWizard.MaxSecs
 
         ' Any SecReport other than 0 or 1 is shown as a Word report.
-        If setSocketClass.SecReport = 0 Then
+        If pFlamesWizard.SecReport = 0 Then
             RBNoReport.Checked = True
             RBReport.Checked = False
             RBTXT.Enabled = False
@@ -35,7 +35,7 @@ Public Class FlamesSecReport
             RBDOC.Checked = False
             Label4.Enabled = False
             TBMaxSeconds.Enabled = False
-        ElseIf setSocketClass.SecReport = 1 Then
+        ElseIf pFlamesWizard.SecReport = 1 Then
             RBNoReport.Checked = False
             RBReport.Checked = True
             RBTXT.Enabled = True
@@ -80,13 +80,13 @@ Public Class FlamesSecReport
     Private Function CreateReportSeconds() As Boolean?
         Dim MaxSecs As Integer = 60
         CreateReportSeconds = False
-        Dim DidItCreateFSFile As Boolean = False
+        Dim reportExists As Boolean = False
         If RBNoReport.Checked = True Then
             ' The codes 0 = no report, 1 = TXT and 2 = Word match the SecReport values that
             ' getControler reads back. MaxSecs keeps its default of 60 here because TBMaxSeconds
             ' is not read.
             pFWControler.CreateFSReportFile(0, MaxSecs)
-            DidItCreateFSFile = True 'Just cause I did not want to change pFWControler.CreateFSReportFile, so it will work for both
+            reportExists = True
         Else
             Try
                 ' CInt throws on empty or non-numeric text, and it rounds decimals, so "80.6"
@@ -98,32 +98,31 @@ Public Class FlamesSecReport
                 Exit Function
             End Try
             If RBTXT.Checked = True Then
-                DidItCreateFSFile = pFWControler.CreateFSReportFile(1, MaxSecs)
+                reportExists = pFWControler.CreateFSReportFile(1, MaxSecs)
             Else
-                DidItCreateFSFile = pFWControler.CreateFSReportFile(2, MaxSecs)
+                reportExists = pFWControler.CreateFSReportFile(2, MaxSecs)
             End If
         End If
-        CreateReportSeconds = DidItCreateFSFile
+        CreateReportSeconds = reportExists
     End Function
 
     Private Sub BNext_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BNext.Click
-        Dim DidItCreateFSFile As Boolean? = CreateReportSeconds()
-        Dim setSocketClass As FlamesWizard
-        Dim fileError As String = ""
+        Dim reportExists As Boolean? = CreateReportSeconds()
+        Dim pFlamesWizard As FlamesWizard
+        Dim answer As DialogResult = DialogResult.None
         ' Seconds that are not a number keep the wizard on this step.
-        If DidItCreateFSFile Is Nothing Then Exit Sub
+        If reportExists Is Nothing Then Exit Sub
 
-        If DidItCreateFSFile = True Then
-            setSocketClass = pFWControler.getFlamesWizard
-            If setSocketClass.SecReport = 1 Then
-                fileError = MessageBox.Show("File " & setSocketClass.TXTFPath & " already exists." & vbNewLine & " Do you want to replace it?", "Save SCL File", MessageBoxButtons.YesNo, MessageBoxIcon.Warning)
-            ElseIf setSocketClass.SecReport = 2 Then
-                fileError = MessageBox.Show("File " & setSocketClass.DOCFPath & " already exists." & vbNewLine & " Do you want to replace it?", "Save SCL File", MessageBoxButtons.YesNo, MessageBoxIcon.Warning)
+        If reportExists = True Then
+            pFlamesWizard = pFWControler.getFlamesWizard
+            If pFlamesWizard.SecReport = 1 Then
+                answer = MessageBox.Show("File " & pFlamesWizard.TXTFPath & " already exists." & vbNewLine & " Do you want to replace it?", "Save SCL File", MessageBoxButtons.YesNo, MessageBoxIcon.Warning)
+            ElseIf pFlamesWizard.SecReport = 2 Then
+                answer = MessageBox.Show("File " & pFlamesWizard.DOCFPath & " already exists." & vbNewLine & " Do you want to replace it?", "Save SCL File", MessageBoxButtons.YesNo, MessageBoxIcon.Warning)
             End If
-            ' MessageBox.Show returns a DialogResult, which becomes a numeric string here, and "7"
-            ' is No. The question comes only after CreateFSReportFile has returned True, and No
-            ' keeps the wizard on this step.
-            If fileError = "7" Then
+            ' The question comes only after CreateFSReportFile has returned True, and No keeps the
+            ' wizard on this step.
+            If answer = DialogResult.No Then
                 Exit Sub
             End If
         End If
@@ -136,19 +135,19 @@ Public Class FlamesSecReport
 
     Private Sub BBack_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BBack.Click
         ' Going back also writes the report, the same as Next.
-        Dim DidItCreateFSFile As Boolean? = CreateReportSeconds()
-        Dim setSocketClass As FlamesWizard
-        Dim fileError As String = ""
-        If DidItCreateFSFile Is Nothing Then Exit Sub
+        Dim reportExists As Boolean? = CreateReportSeconds()
+        Dim pFlamesWizard As FlamesWizard
+        Dim answer As DialogResult = DialogResult.None
+        If reportExists Is Nothing Then Exit Sub
 
-        If DidItCreateFSFile = True Then
-            setSocketClass = pFWControler.getFlamesWizard
-            If setSocketClass.SecReport = 1 Then
-                fileError = MessageBox.Show("File " & setSocketClass.TXTFPath & " already exists." & vbNewLine & " Do you want to replace it?", "Save SCL File", MessageBoxButtons.YesNo, MessageBoxIcon.Warning)
-            ElseIf setSocketClass.SecReport = 2 Then
-                fileError = MessageBox.Show("File " & setSocketClass.DOCFPath & " already exists." & vbNewLine & " Do you want to replace it?", "Save SCL File", MessageBoxButtons.YesNo, MessageBoxIcon.Warning)
+        If reportExists = True Then
+            pFlamesWizard = pFWControler.getFlamesWizard
+            If pFlamesWizard.SecReport = 1 Then
+                answer = MessageBox.Show("File " & pFlamesWizard.TXTFPath & " already exists." & vbNewLine & " Do you want to replace it?", "Save SCL File", MessageBoxButtons.YesNo, MessageBoxIcon.Warning)
+            ElseIf pFlamesWizard.SecReport = 2 Then
+                answer = MessageBox.Show("File " & pFlamesWizard.DOCFPath & " already exists." & vbNewLine & " Do you want to replace it?", "Save SCL File", MessageBoxButtons.YesNo, MessageBoxIcon.Warning)
             End If
-            If fileError = "7" Then
+            If answer = DialogResult.No Then
                 Exit Sub
             End If
         End If
@@ -163,9 +162,8 @@ Public Class FlamesSecReport
     End Sub
 
     Private Sub BCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BCancel.Click
-        Dim response As String = MsgBox("Are you sure you want to close ZendeLor Flames Wizard?", MsgBoxStyle.YesNo)
-        ' MsgBox returns a MsgBoxResult, which becomes a numeric string here, and "6" is Yes.
-        If response = "6" Then
+        Dim response As MsgBoxResult = MsgBox("Are you sure you want to close ZendeLor Flames Wizard?", MsgBoxStyle.YesNo)
+        If response = MsgBoxResult.Yes Then
             Me.Close()
         End If
     End Sub

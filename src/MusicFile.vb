@@ -124,10 +124,8 @@ Public Class MusicFile
     ' Cancel
     Private Sub BCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BCancel.Click
 
-        Dim answ As String = MsgBox("Are you sure you want to close ZendeLor Flames Wizard?", MsgBoxStyle.YesNo)
-        ' MsgBox returns a MsgBoxResult, and converting it to a String gives its number, so Yes
-        ' becomes "6".
-        If (answ = "6") Then
+        Dim answ As MsgBoxResult = MsgBox("Are you sure you want to close ZendeLor Flames Wizard?", MsgBoxStyle.YesNo)
+        If (answ = MsgBoxResult.Yes) Then
 
             ' Close this Form
             Me.Close()

@@ -142,10 +142,9 @@ Public Class PrinoTo
             Me.Close()
             Exit Sub
         End If
-        Dim answer As String
+        Dim answer As MsgBoxResult
         answer = MsgBox("Are you sure you want to close ZendeLor Flames Wizard?", MsgBoxStyle.YesNo)
-        ' The MsgBox result is stored as a String, so Yes (6) compares as "6".
-        If answer = "6" Then
+        If answer = MsgBoxResult.Yes Then
             Me.Close()
         End If
     End Sub
@@ -154,28 +153,26 @@ Public Class PrinoTo
         ' Disabled at once so a second click cannot start another run. The form closes afterwards
         ' either way.
         BCreate.Enabled = False
-        Dim FWControler As FlamesWizard
-        FWControler = pFWControler.getFlamesWizard()
+        Dim pFlamesWizard As FlamesWizard
+        pFlamesWizard = pFWControler.getFlamesWizard()
 
         ' SecReport 2 means a Word report. The warning is shown before the run because
         ' createSCLFile does not return until it has finished.
-        If FWControler.SecReport = 2 Then
+        If pFlamesWizard.SecReport = 2 Then
             MessageBox.Show("This process might take long." & vbCrLf & "Please wait till it finishes.", "Information", MessageBoxButtons.OK, MessageBoxIcon.Information)
         End If
 
         Dim msgError As String = pFWControler.createSCLFile()
-        Dim answer As String
-        Dim success As String
         ' createSCLFile returns message text. Any text containing "ERROR" is shown as a failure.
         ' Anything else is shown as the success text, with the title taken from the report mode.
         If msgError.Contains("ERROR") Then
-            answer = MessageBox.Show(msgError, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
-        ElseIf FWControler.SecReport = 0 Then
-            success = MessageBox.Show(msgError, "SCL File Successfully Created", MessageBoxButtons.OK, MessageBoxIcon.Information)
-        ElseIf FWControler.SecReport = 1 Then
-            success = MessageBox.Show(msgError, "SCL & TXT Files Successfully Created", MessageBoxButtons.OK, MessageBoxIcon.Information)
-        ElseIf FWControler.SecReport = 2 Then
-            success = MessageBox.Show(msgError, "SCL & DOC Files Successfully Created", MessageBoxButtons.OK, MessageBoxIcon.Information)
+            MessageBox.Show(msgError, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        ElseIf pFlamesWizard.SecReport = 0 Then
+            MessageBox.Show(msgError, "SCL File Successfully Created", MessageBoxButtons.OK, MessageBoxIcon.Information)
+        ElseIf pFlamesWizard.SecReport = 1 Then
+            MessageBox.Show(msgError, "SCL & TXT Files Successfully Created", MessageBoxButtons.OK, MessageBoxIcon.Information)
+        ElseIf pFlamesWizard.SecReport = 2 Then
+            MessageBox.Show(msgError, "SCL & DOC Files Successfully Created", MessageBoxButtons.OK, MessageBoxIcon.Information)
         End If
 
         Me.Close()
@@ -395,13 +392,13 @@ Public Class PrinoTo
     ''' </summary>
     Private Function checkExistsFile() As Boolean
         Dim ExistsFile As Boolean
-        Dim answer As String
+        Dim answer As DialogResult
         ' Records the path and returns whether a file already exists there.
         ExistsFile = pFWControler.addSCLFilePath(TBSCLFilePath.Text)
         If ExistsFile Then
             answer = MessageBox.Show("File " & TBSCLFilePath.Text & " already exists." & vbCrLf & " Do you want to replace it?", "Save SCL File", MessageBoxButtons.YesNo, MessageBoxIcon.Warning)
-            ' "7" is the No result, which keeps the wizard on this step.
-            If answer = "7" Then
+            ' No keeps the wizard on this step.
+            If answer = DialogResult.No Then
                 Return False
             End If
         End If
@@ -442,20 +439,20 @@ Public Class PrinoTo
     ''' user does not want the report file replaced.
     ''' </summary>
     Private Function checkCreateReportSeconds() As Boolean
-        Dim yesno As String
+        Dim yesno As DialogResult
         Dim exists As Boolean? = CreateReportSeconds()
         If exists Is Nothing Then Return False
         If exists Then
-            Dim FWControler As FlamesWizard
-            FWControler = pFWControler.getFlamesWizard()
-            yesno = ""
-            If FWControler.SecReport = 1 Then 'SCL & TXT
-                yesno = MessageBox.Show("File " & FWControler.TXTFPath & " already exists." & vbCrLf & " Do you want to replace it?", "Save SCL File", MessageBoxButtons.YesNo, MessageBoxIcon.Warning)
-            ElseIf FWControler.SecReport = 2 Then 'SCL & DOC
-                yesno = MessageBox.Show("File " & FWControler.DOCFPath & " already exists." & vbCrLf & " Do you want to replace it?", "Save SCL File", MessageBoxButtons.YesNo, MessageBoxIcon.Warning)
+            Dim pFlamesWizard As FlamesWizard
+            pFlamesWizard = pFWControler.getFlamesWizard()
+            yesno = DialogResult.None
+            If pFlamesWizard.SecReport = 1 Then 'SCL & TXT
+                yesno = MessageBox.Show("File " & pFlamesWizard.TXTFPath & " already exists." & vbCrLf & " Do you want to replace it?", "Save SCL File", MessageBoxButtons.YesNo, MessageBoxIcon.Warning)
+            ElseIf pFlamesWizard.SecReport = 2 Then 'SCL & DOC
+                yesno = MessageBox.Show("File " & pFlamesWizard.DOCFPath & " already exists." & vbCrLf & " Do you want to replace it?", "Save SCL File", MessageBoxButtons.YesNo, MessageBoxIcon.Warning)
             End If
-            ' yesno stays "" when there is no report, so only an explicit No matches.
-            If yesno = "7" Then
+            ' yesno stays None when there is no report, so only an explicit No matches.
+            If yesno = DialogResult.No Then
                 Return False
             End If
         End If
@@ -483,7 +480,6 @@ Public Class PrinoTo
     Private Function CreateReportSeconds() As Boolean?
         Dim secs As Integer = 60
         Dim flag As Boolean = False
-        Dim ans As Boolean = False
         If RBNoReport.Checked Then
             ' With no report, mode 0 is sent with the default 60 seconds, and the result is
             ' ignored.
@@ -495,7 +491,6 @@ Public Class PrinoTo
                 secs = CInt(TBMaxSeconds.Text)
             Catch ex As Exception
                 MessageBox.Show("Maximum Seconds must be a number.", "Maximum Seconds", MessageBoxButtons.OK, MessageBoxIcon.Warning)
-                ans = False
                 Exit Function
             End Try
             If RBTXT.Checked Then
@@ -504,8 +499,7 @@ Public Class PrinoTo
                 flag = pFWControler.CreateFSReportFile(2, secs)
             End If
         End If
-        ans = flag
-        Return ans
+        Return flag
     End Function
 
     Private Function checkFlamesDurations() As Integer

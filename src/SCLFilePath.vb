@@ -58,11 +58,11 @@ Public Class SCLFilePath
         ' The path is stored before the overwrite question, so it stays recorded even when the
         ' user answers No.
         Dim exists As Boolean = Me.pFWControler.addSCLFilePath(TBSCLFilePath.Text)
-        Dim result As String
+        Dim result As DialogResult
         If exists = True Then
             result = MessageBox.Show("File " & Me.TBSCLFilePath.Text & " already exists." & vbCrLf & _
             " Do you want to replace it?", "Save SCL File", MessageBoxButtons.YesNo, MessageBoxIcon.Warning)
-            If result = vbNo Then
+            If result = DialogResult.No Then
                 Exit Sub
             End If
         End If
@@ -73,7 +73,7 @@ Public Class SCLFilePath
     End Sub
 
     Private Sub BCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BCancel.Click
-        Dim MSGBresult As String
+        Dim MSGBresult As MsgBoxResult
         MSGBresult = MsgBox("Are you sure you want to close ZendeLor Flames Wizard?", vbYesNo)
         If MSGBresult = vbYes Then
             Me.Close()

@@ -83,15 +83,14 @@ Public Class ZendeLorFile
     End Sub
 
     Private Sub BCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BCancel.Click
-        Dim answer As String
+        Dim answer As MsgBoxResult
         ' With no path chosen there is nothing to lose, so Cancel closes without asking.
         If TBZendeLorFilePath.Text = "" Then
             Me.Close()
         Else
-            answer = CStr(MsgBox("Are you sure you want to close ZendeLor Flames Wizard?", MsgBoxStyle.YesNo))
-            ' MsgBox returns a MsgBoxResult, and CStr turns MsgBoxResult.Yes into "6", so only a
-            ' Yes answer closes the form.
-            If answer = "6" Then
+            answer = MsgBox("Are you sure you want to close ZendeLor Flames Wizard?", MsgBoxStyle.YesNo)
+            ' Only a Yes answer closes the form.
+            If answer = MsgBoxResult.Yes Then
                 Me.Close()
             End If
         End If
