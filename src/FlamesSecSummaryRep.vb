@@ -6,7 +6,7 @@ Imports Microsoft.Office.Interop
 Public Class FlamesSecSummaryRep
 
     ''' <summary>
-    ''' Last index of the unique flame codes, set by getFlameCodes2. getCRData sizes the summary
+    ''' Last index of the unique flame codes, set by getFlameCodes. getCRData sizes the summary
     ''' array with it.
     ''' </summary>
     Private TotalRows As Integer = 0
@@ -27,40 +27,40 @@ Public Class FlamesSecSummaryRep
 
     'Main part. This function returns the Flame Codes data used the the Documents/Excel files
     Private Function getCRData(ByVal MDBFilePath As String, ByVal fileExt As String, ByVal LPG As Boolean, ByVal FlameDuration1 As Double, ByVal FlameDuration2 As Double) As String(,)
-        Dim codes2() As String
+        Dim codes() As String
 
         ' Each helper opens and closes this connection itself, so it is closed between calls.
         Dim cn As New OleDb.OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & MDBFilePath)
         lastArrayPos = 0
 
         'Get all the data from the database
-        Dim data2(,) As String = Me.getAllData(cn, fileExt)
+        Dim data(,) As String = Me.getAllData(cn, fileExt)
         ' No rows (or no readable table) give an empty summary; a Comment that is not a number, none.
-        If data2 Is Nothing Then Return New String(-1, 2) {}
-        If data2(0, 0) = "ERROR" Then Return Nothing
+        If data Is Nothing Then Return New String(-1, 2) {}
+        If data(0, 0) = "ERROR" Then Return Nothing
 
-        'Refine codes in array (data2) if it's LPG
+        'Refine codes in array (data) if it's LPG
         If (LPG = True) Then
             'This function converts other colors to yellow codes; Nothing when one cannot be
-            data2 = Me.ConvertToLPG(data2)
-            If data2 Is Nothing Then Return Nothing
+            data = Me.ConvertToLPG(data)
+            If data Is Nothing Then Return Nothing
 
             'Get unique Flame Codes
-            codes2 = Me.getFlameCodes2(data2)
+            codes = Me.getFlameCodes(data)
         Else
             'Get unique Flame Codes
-            codes2 = Me.getFlameCodes2(cn, fileExt)
+            codes = Me.getFlameCodes(cn, fileExt)
         End If
 
         '###################################################################
 
         'Add flames firing time
-        data2 = Me.addFlamesFiringTime(data2, FlameDuration1, FlameDuration2)
+        data = Me.addFlamesFiringTime(data, FlameDuration1, FlameDuration2)
 
         'Arrange times
-        data2 = Me.arrangeTimes(data2)
+        data = Me.arrangeTimes(data)
 
-        data2 = Me.convertTimes(data2)
+        data = Me.convertTimes(data)
 
         '###################################################################
 
@@ -74,39 +74,39 @@ Public Class FlamesSecSummaryRep
         ''0, 2 = Number of times Used
         ''##############################################
 
-        SummaryDB = Me.addSingleCodes(SummaryDB, codes2, data2)
+        SummaryDB = Me.addSingleCodes(SummaryDB, codes, data)
 
         ' Single codes are placed first, so each group's seconds and times are added onto the rows
         ' of its channel codes that already exist. Channels not seen yet get new rows after them.
-        SummaryDB = Me.addGroupCodes(SummaryDB, codes2, data2)
+        SummaryDB = Me.addGroupCodes(SummaryDB, codes, data)
 
         Return SummaryDB
     End Function
 
-    Private Function addSingleCodes(ByVal SummaryDB As String(,), ByVal FlameCodes2() As String, ByVal data As String(,)) As String(,)
+    Private Function addSingleCodes(ByVal SummaryDB As String(,), ByVal codes() As String, ByVal data As String(,)) As String(,)
         Dim TotalSecs
         Dim pos As Integer
         Dim result As Boolean
 
-        ' i also indexes FlameCodes2. Its length is at least the summary row count, because
+        ' i also indexes codes. Its length is at least the summary row count, because
         ' TotalRows is one less than the number of unique codes.
         For i As Integer = 0 To (SummaryDB.Length / 3) - 1
 
-            If (FlameCodes2(i) <> Nothing) Then
-                result = Me.isSingleCode(FlameCodes2(i))
+            If (codes(i) <> Nothing) Then
+                result = Me.isSingleCode(codes(i))
 
                 If (result = True) Then
 
-                    ' A code is added only once, and later duplicates in FlameCodes2 are skipped.
-                    pos = Me.arrayContainsCode(SummaryDB, FlameCodes2(i))
+                    ' A code is added only once, and later duplicates in codes are skipped.
+                    pos = Me.arrayContainsCode(SummaryDB, codes(i))
                     If (pos = -1) Then
                         'Code not found. Add new code to array
 
-                        SummaryDB(lastArrayPos, 0) = FlameCodes2(i)
+                        SummaryDB(lastArrayPos, 0) = codes(i)
 
                         ' TotalSecs is the Object array from getTotalSeconds: (0) seconds, (1)
                         ' times.
-                        TotalSecs = Me.getTotalSeconds(data, FlameCodes2(i))
+                        TotalSecs = Me.getTotalSeconds(data, codes(i))
                         SummaryDB(lastArrayPos, 1) = TotalSecs(0)
                         SummaryDB(lastArrayPos, 2) = TotalSecs(1)
 
@@ -148,7 +148,7 @@ Public Class FlamesSecSummaryRep
         Return Pos
     End Function
 
-    Private Function addGroupCodes(ByVal SummaryDB As String(,), ByVal FlameCodes2() As String, ByVal data As String(,)) As String(,)
+    Private Function addGroupCodes(ByVal SummaryDB As String(,), ByVal codes() As String, ByVal data As String(,)) As String(,)
         'Add this group code and accumulate the total seconds it uses
         Dim channels() As String
         Dim TotalSecs
@@ -161,12 +161,12 @@ Public Class FlamesSecSummaryRep
         ''##############################################
 
         For i As Integer = 0 To (SummaryDB.Length / 3) - 1
-            If (FlameCodes2(i) <> Nothing) Then
+            If (codes(i) <> Nothing) Then
 
-                If (Me.isGroupCode(FlameCodes2(i)) = True) Then
+                If (Me.isGroupCode(codes(i)) = True) Then
 
-                    channels = pFlameCodes.getChannelsCodesFromGroupCode(FlameCodes2(i))
-                    TotalSecs = Me.getTotalSeconds(data, FlameCodes2(i))
+                    channels = pFlameCodes.getChannelsCodesFromGroupCode(codes(i))
+                    TotalSecs = Me.getTotalSeconds(data, codes(i))
 
                     ' Every channel of the group is credited with the group's full seconds and
                     ' count. A group fired 3 times for 4.5 s in total, with two channels, adds 4.5
@@ -432,7 +432,6 @@ Public Class FlamesSecSummaryRep
             End If
 
             'Add some formatting
-            t.Cell(row, 2).Range.ParagraphFormat.Alignment = Word.WdParagraphAlignment.wdAlignParagraphLeft
             t.Cell(row, 2).Range.ParagraphFormat.Alignment = Word.WdParagraphAlignment.wdAlignParagraphRight
             t.Cell(row, 3).Range.ParagraphFormat.Alignment = Word.WdParagraphAlignment.wdAlignParagraphRight
 
@@ -595,26 +594,26 @@ Public Class FlamesSecSummaryRep
     End Function
 
     'Get unique Flame Codes from the data array
-    Private Function getFlameCodes2(ByVal data As String(,)) As String()
+    Private Function getFlameCodes(ByVal data As String(,)) As String()
         ' Sized to the row count, so slots after the last unique code stay Nothing.
-        Dim FlameCodes(0 To (data.Length / 5) - 1) As String
-        Dim FlamesCodes2Pos As Integer = 0
+        Dim codes(0 To (data.Length / 5) - 1) As String
+        Dim codesPos As Integer = 0
         For i As Integer = 0 To (data.Length / 5) - 1
 
-            If (Not (ArrayContains(data(i, 4), FlameCodes))) Then
-                FlameCodes(FlamesCodes2Pos) = data(i, 4)
+            If (Not (ArrayContains(data(i, 4), codes))) Then
+                codes(codesPos) = data(i, 4)
                 ' TotalRows tracks the index of the last unique code added.
-                TotalRows = FlamesCodes2Pos
-                FlamesCodes2Pos += 1
+                TotalRows = codesPos
+                codesPos += 1
             End If
         Next
-        Return FlameCodes
+        Return codes
     End Function
 
-    Private Function ArrayContains(ByVal code As String, ByVal FlameCodes2() As String) As Boolean
+    Private Function ArrayContains(ByVal code As String, ByVal codes() As String) As Boolean
         Dim Contains As Boolean = False
-        For i As Integer = 0 To FlameCodes2.Length - 1
-            If (FlameCodes2(i) = code) Then
+        For i As Integer = 0 To codes.Length - 1
+            If (codes(i) = code) Then
                 Contains = True
                 Exit For
             End If
@@ -738,7 +737,7 @@ Public Class FlamesSecSummaryRep
         Return data
     End Function
 
-    Private Function getFlameCodes2(ByVal cn As OleDb.OleDbConnection, ByVal fileExt As String) As String()
+    Private Function getFlameCodes(ByVal cn As OleDb.OleDbConnection, ByVal fileExt As String) As String()
         Dim codes() As String 'data(0): Flame Code
 
         Dim cmd As OleDb.OleDbCommand

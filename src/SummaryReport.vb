@@ -5,7 +5,7 @@ Imports System.Data.OleDb
 Public Class SummaryReport
 
     ''' <summary>
-    ''' Last index of the distinct flame codes. It is written by getFlameCodes2 and read by
+    ''' Last index of the distinct flame codes. It is written by getFlameCodes and read by
     ''' getCRData.
     ''' </summary>
     Private TotalRows As Integer = 0
@@ -49,7 +49,7 @@ Public Class SummaryReport
         With WdDoc
             ' Delete all text
             .Range.Delete()
-            WdSel = CType(CType(WdApp, Microsoft.Office.Interop.Word.Application).Selection, Microsoft.Office.Interop.Word.Selection)
+            WdSel = WdApp.Selection
             With WdSel
                 ' Setup Font Settings
                 .Font.Name = "Verdana"
@@ -142,7 +142,7 @@ Public Class SummaryReport
         With WdDoc
             ' Delete all text
             .Range.Delete()
-            WdSel = CType(CType(WdApp, Microsoft.Office.Interop.Word.Application).Selection, Microsoft.Office.Interop.Word.Selection)
+            WdSel = WdApp.Selection
             WdRange = .Range(0, 0)
             WdRange.ParagraphFormat.Alignment = WdParagraphAlignment.wdAlignParagraphCenter
 
@@ -196,9 +196,8 @@ Public Class SummaryReport
 
 
     Private Function getCRData(ByVal MDBFilePath As String) As String(,)
-        Dim MDBPath As String = MDBFilePath
         ' The Jet 4.0 provider only loads in a 32-bit process.
-        Dim cn As OleDbConnection = New OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & MDBPath)
+        Dim cn As OleDbConnection = New OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & MDBFilePath)
 
         ' Set a base array with all data
         Dim str As String(,) = getAllData(cn)
@@ -209,8 +208,8 @@ Public Class SummaryReport
         str = convertTimes(str)
         ' Code Name,Total Seconds,Count
         Dim objectToFill As String(,)
-        Dim namesFlameCodesStr As String() = getFlameCodes2(cn)
-        ' TotalRows is only set inside getFlameCodes2, so that call must come before this line.
+        Dim namesFlameCodesStr As String() = getFlameCodes(cn)
+        ' TotalRows is only set inside getFlameCodes, so that call must come before this line.
         ' TotalRows is the last index, so the array holds exactly one row per distinct code.
         objectToFill = New String(TotalRows, 2) {}
 
@@ -301,7 +300,7 @@ Public Class SummaryReport
         End Try
 
         While dr.Read = True
-            rowsTotal = CInt(dr.GetInt32(0))
+            rowsTotal = dr.GetInt32(0)
         End While
         dr.Close()
         cn.Close()
@@ -312,7 +311,7 @@ Public Class SummaryReport
     End Function
 
     ' Returns all flame codes.
-    Private Function getFlameCodes2(ByVal cn As OleDbConnection) As String()
+    Private Function getFlameCodes(ByVal cn As OleDbConnection) As String()
         Dim rowsTotal As Integer = getRowsTotal(cn)
         Dim dataCmd As OleDbCommand
         Dim dr As OleDbDataReader = Nothing
