@@ -1,7 +1,7 @@
 Imports System.IO
 
 ''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''
-' ----- FileManager class
+' ----- FilesManager class
 ''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''
 Public Class FilesManager
 
@@ -112,7 +112,7 @@ Public Class FilesManager
         ' an empty file; an exception from that creation is not caught.
         Try
             Dim sr As StreamReader = File.OpenText(FilePath)
-            Dim line As String = sr.ReadLine()
+            sr.ReadLine()
             sr.Close()
             x = True
         Catch e As Exception

@@ -113,14 +113,12 @@ Public Class FlameCodes
         Dim dr As OleDbDataReader = Nothing
 
         cn.Open()
-        Dim j = 0
         cmd = New OleDbCommand("select FCode from Flame where code=?", cn)
         cmd.Parameters.AddWithValue("?", If(code, ""))
         dr = cmd.ExecuteReader()
         While dr.Read()
             ' No matching row leaves result at 0.
             result = dr.GetInt32(0)
-            j += 1
         End While
 
         cn.Close()

@@ -7,10 +7,10 @@ Public Class FlameCodes2
     ''' <summary>
     ''' Each FlameCodes2 instance creates its own set of colour tables.
     ''' </summary>
-    Private RedFC As New Global.PrinoTo.RedFlameCodes
-    Private YellowFC As New Global.PrinoTo.YellowFlameCodes
-    Private GreenFC As New Global.PrinoTo.GreenFlameCodes
-    Private BlueFC As New Global.PrinoTo.BlueFlameCodes
+    Private RedFC As New RedFlameCodes
+    Private YellowFC As New YellowFlameCodes
+    Private GreenFC As New GreenFlameCodes
+    Private BlueFC As New BlueFlameCodes
 
     Public Function getChannelsFromCode(ByVal code As String) As String
 
@@ -95,8 +95,8 @@ Public Class FlameCodes2
 
     Public Function getFlameCode(ByVal code As String) As Integer
 
-        Dim returnedColorCode As Integer, thiscolor As String
-        thiscolor = ""
+        Dim flameCode As Integer, channel As String
+        channel = ""
         ' Drops the first five characters. A code shorter than five characters throws here. A code
         ' of exactly five leaves nothing, and CInt("") then throws.
         code = New String(code.ToCharArray, 5, code.Length - 5)
@@ -109,13 +109,13 @@ Public Class FlameCodes2
             If myarray(i) = "a" Then
                 Exit For
             Else
-                thiscolor = thiscolor & myarray(i)
+                channel = channel & myarray(i)
             End If
         Next
 
-        returnedColorCode = getFlameCode2(CInt(thiscolor))
+        flameCode = getFlameCodeFromChannel(CInt(channel))
 
-        Return returnedColorCode
+        Return flameCode
 
 
     End Function
@@ -124,7 +124,7 @@ Public Class FlameCodes2
     ''' Maps a channel number to a flame unit number, four channels per unit, the same as (code + 3)
     ''' \ 4 for 1 to 208. For example, 14 gives 4 and 208 gives 52.
     ''' </summary>
-    Public Function getFlameCode2(ByVal code As Integer) As Integer
+    Public Function getFlameCodeFromChannel(ByVal code As Integer) As Integer
         If code = 1 Or code = 2 Or code = 3 Or code = 4 Then
 
             Return 1

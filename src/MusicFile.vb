@@ -3,32 +3,32 @@
 ''' </summary>
 Public Class MusicFile
 
-    ' aktueller Controller
+    ' current controller
     Private pFWControler As FWControler
 
     ''' <summary>
     ''' Integer division centres the form on the primary screen, e.g. (1040 - 306) \ 2 = 367.
     ''' </summary>
     Private Sub MusicFile_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
-        ' Dieses Formular in der Mitte des Bildschirms anzeigen.
-        ' Vertikaler Offset
+        ' Show this form in the middle of the screen.
+        ' Vertical offset
         Me.Top = (Screen.PrimaryScreen.WorkingArea.Height - Me.Height) \ 2
-        ' Horizontaler Offset
+        ' Horizontal offset
         Me.Left = (Screen.PrimaryScreen.WorkingArea.Width - Me.Width) \ 2
     End Sub
 
     '''<summary>
-    ''' Schließt die AboutBox und die License
+    ''' Closes the AboutBox and the License
     ''' </summary>
     Private Sub MusicFile_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        ' AboutBox und License schließen.
+        ' Close AboutBox and License.
         AboutBox.Close()
         ' Back and Next also close this form, so these close on every step change.
         License.Close()
     End Sub
 
     '''<summary>
-    ''' Set the controller to this formular
+    ''' Set the controller to this form
     ''' </summary>
     Public Sub getControler(ByVal pFWControler As FWControler)
 
