@@ -191,9 +191,8 @@ Public Class PrinoTo
                 PStep5.Location = New System.Drawing.Point(621, 268)
                 PStep6.Location = New System.Drawing.Point(621, 268)
                 PStep7.Location = New System.Drawing.Point(621, 268)
-                ' In VB, "" and vbNullString compare equal, so Next depends only on whether a path
-                ' has been entered.
-                If TBZendeLorFilePath.Text <> vbNullString Or TBZendeLorFilePath.Text <> "" Then
+                ' Next depends only on whether a path has been entered.
+                If TBZendeLorFilePath.Text <> "" Then
                     BNext.Enabled = True
                 Else
                     BNext.Enabled = False
@@ -210,7 +209,7 @@ Public Class PrinoTo
                 PStep6.Location = New System.Drawing.Point(621, 268)
                 PStep7.Location = New System.Drawing.Point(621, 268)
                 Label4.Enabled = True
-                If TBMusicFilePath.Text <> vbNullString Or TBMusicFilePath.Text <> "" Then
+                If TBMusicFilePath.Text <> "" Then
                     BNext.Enabled = True
                 Else
                     BNext.Enabled = False
@@ -508,8 +507,7 @@ Public Class PrinoTo
         Dim flamesDur2 As Double
         Dim out As Integer = 0 '0 - Empty Values, 1 - Same values, 2 - Fine, -1 Value is not a number
         ' A single blank box is enough to count as empty.
-        If (TBFlameDur1.Text = "" Or TBFlameDur1.Text = vbNullString _
-            Or TBFlameDur2.Text = "" Or TBFlameDur2.Text = vbNullString) Then
+        If (TBFlameDur1.Text = "" Or TBFlameDur2.Text = "") Then
         
             out = 0 'Empty strings
         Else
