@@ -200,24 +200,24 @@ Public Class FlamesSecSummaryRep
         'otherwise it adds a new code to the array and then accumulating the seconds and times.
 
         Dim AlreadyAdded As Boolean
-        For i2 As Integer = 0 To (channels.Length - 1)
+        For i As Integer = 0 To (channels.Length - 1)
             AlreadyAdded = False
-            For i3 As Integer = 0 To (SummaryDB.Length / 3) - 1
+            For j As Integer = 0 To (SummaryDB.Length / 3) - 1
 
                 ' The scan does not stop at a match, so every row holding this code is updated.
-                If (SummaryDB(i3, 0) = channels(i2)) Then
+                If (SummaryDB(j, 0) = channels(i)) Then
                     'The code is already in the DB
-                    SummaryDB(i3, 1) = CDbl(SummaryDB(i3, 1)) + TotalSecs
+                    SummaryDB(j, 1) = CDbl(SummaryDB(j, 1)) + TotalSecs
                     ' Values are stored as text, so they are parsed and written back as strings on
                     ' each addition.
-                    SummaryDB(i3, 2) = CInt(SummaryDB(i3, 2)) + TotalTimes
+                    SummaryDB(j, 2) = CInt(SummaryDB(j, 2)) + TotalTimes
                     AlreadyAdded = True
                 End If
             Next
 
             If (AlreadyAdded = False) Then
                 'The code is not in the DB
-                SummaryDB = Me.addNewCodeIntoArray(SummaryDB, channels(i2), TotalSecs, TotalTimes)
+                SummaryDB = Me.addNewCodeIntoArray(SummaryDB, channels(i), TotalSecs, TotalTimes)
             End If
         Next
         Return SummaryDB
@@ -304,10 +304,10 @@ Public Class FlamesSecSummaryRep
     Private Function searchNextTimeRow(ByVal data As String(,), ByVal pos As Integer) As Integer
         Dim res As Integer
         ' Returns 0 when no later row has a different time.
-        For i2 As Integer = (pos + 1) To (data.Length / 5) - 1
-            If (data(pos, 0) <> data(i2, 0)) Then
+        For i As Integer = (pos + 1) To (data.Length / 5) - 1
+            If (data(pos, 0) <> data(i, 0)) Then
                 'Found next element with a different time
-                res = i2
+                res = i
                 Exit For
             End If
         Next
@@ -392,23 +392,23 @@ Public Class FlamesSecSummaryRep
         Dim row As Integer = 2
         Dim a As Double
         Dim b As Integer
-        For I4 As Integer = 0 To (Data.Length / 3) - 1
-            If (Data(I4, 0) = Nothing) Then
+        For i As Integer = 0 To (Data.Length / 3) - 1
+            If (Data(i, 0) = Nothing) Then
                 Exit For
             End If
 
             ' Codes at or above MaxSeconds get " (*)" and red text, and the footnote is written
             ' after the table.
-            If (CDbl(Data(I4, 1)) >= MaxSeconds) Then
+            If (CDbl(Data(i, 1)) >= MaxSeconds) Then
                 hasMaxSecondsFlamesCode = True
-                t.Cell(row, 1).Range.Text = Data(I4, 0) & " (*)"
+                t.Cell(row, 1).Range.Text = Data(i, 0) & " (*)"
 
                 'Text color change to red
                 t.Cell(row, 1).Range.Font.Color = Word.WdColor.wdColorRed
                 t.Cell(row, 2).Range.Font.Color = Word.WdColor.wdColorRed
                 t.Cell(row, 3).Range.Font.Color = Word.WdColor.wdColorRed
             Else
-                t.Cell(row, 1).Range.Text = Data(I4, 0)
+                t.Cell(row, 1).Range.Text = Data(i, 0)
 
                 'Text color change to black
                 t.Cell(row, 1).Range.Font.Color = Word.WdColor.wdColorBlack
@@ -416,8 +416,8 @@ Public Class FlamesSecSummaryRep
                 t.Cell(row, 3).Range.Font.Color = Word.WdColor.wdColorBlack
             End If
 
-            t.Cell(row, 2).Range.Text = Data(I4, 1)
-            t.Cell(row, 3).Range.Text = Data(I4, 2)
+            t.Cell(row, 2).Range.Text = Data(i, 1)
+            t.Cell(row, 3).Range.Text = Data(i, 2)
 
             ' row / 2 is whole for even rows. For odd rows it ends in .5 and never equals the
             ' rounded value. So only odd table rows (3, 5, ...) get the light shading, and row 1
@@ -622,26 +622,26 @@ Public Class FlamesSecSummaryRep
     End Function
 
     Private Function arrangeTimes(ByVal data As String(,)) As String(,)
-        For I3 As Integer = 1 To (data.Length / 5) - 1
+        For i As Integer = 1 To (data.Length / 5) - 1
             'Subtract actual time to the previous time (for some action) the get a time in milliseconds
-            data(I3, 1) = CDbl(data(I3, 0)) - CDbl(data(I3 - 1, 0))
+            data(i, 1) = CDbl(data(i, 0)) - CDbl(data(i - 1, 0))
         Next
         Return data
     End Function
 
     Private Function convertTimes(ByVal data As String(,)) As String(,)
         Dim temp As Integer
-        For I3 As Integer = 0 To (data.Length / 5) - 1
+        For i As Integer = 0 To (data.Length / 5) - 1
             'Convert the time in milliseconds to tenths of a second
-            If (I3 = 0) Then
+            If (i = 0) Then
                 ' Row 0 uses its absolute time and other rows the gap from arrangeTimes.
                 ' Milliseconds times 10 over 1000 gives tenths of a second. Storing that in an
                 ' Integer rounds half to even, so 1250 ms gives 12 and 1350 ms gives 14.
-                temp = ((CDbl(data(I3, 0)) * 10) / (1000))
+                temp = ((CDbl(data(i, 0)) * 10) / (1000))
             Else
-                temp = ((CDbl(data(I3, 1)) * 10) / (1000))
+                temp = ((CDbl(data(i, 1)) * 10) / (1000))
             End If
-            data(I3, 1) = temp
+            data(i, 1) = temp
         Next
         Return data
     End Function
@@ -649,15 +649,15 @@ Public Class FlamesSecSummaryRep
     'If a color code is not a yellow one, then calculates the number of the code then calculates the corresponding yellow code
     Private Function ConvertToLPG(ByVal data As String(,)) As String(,)
         Dim NewCode As String
-        For I4 As Integer = 0 To (data.Length / 5) - 1
+        For i As Integer = 0 To (data.Length / 5) - 1
             ' Codes that are not flame codes (the lights) stay as they are.
-            If (data(I4, 4).Contains("YEL") = False) And pFlameCodes.isFlameCode(data(I4, 4)) Then
-                NewCode = pFlameCodes.convertColorToYellowCode(data(I4, 4))
+            If (data(i, 4).Contains("YEL") = False) And pFlameCodes.isFlameCode(data(i, 4)) Then
+                NewCode = pFlameCodes.convertColorToYellowCode(data(i, 4))
                 If (NewCode = "") Then
                     data = Nothing
                     Exit For
                 Else
-                    data(I4, 4) = NewCode
+                    data(i, 4) = NewCode
                 End If
             End If
         Next
