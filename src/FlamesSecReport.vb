@@ -86,7 +86,7 @@ Public Class FlamesSecReport
             ' getControler reads back. MaxSecs keeps its default of 60 here because TBMaxSeconds
             ' is not read.
             pFWControler.CreateFSReportFile(0, MaxSecs)
-            reportExists = True
+            reportExists = True ' No report file to ask about, so the step goes on.
         Else
             Try
                 ' CInt throws on empty or non-numeric text, and it rounds decimals, so "80.6"
